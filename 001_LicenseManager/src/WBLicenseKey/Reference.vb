@@ -295,6 +295,10 @@ Namespace WBLicenseKey
         End Property
     End Class
     
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.42")>  _
+    Public Delegate Sub SubscribeToMailListHttpCompletedEventHandler(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
+    
     ''' <summary>
     ''' ActivateKey completion uses the base AsyncCompletedEventArgs, so the handler gets no result
     ''' value, only Error, Cancelled and UserState.
@@ -504,6 +508,10 @@ Namespace WBLicenseKey
         End Property
     End Class
     
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.42")>  _
+    Public Delegate Sub RenewMaintenancePlanCompletedEventHandler(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
+    
     ''' <summary>
     ''' CancelMaintenancePlan completion uses the base AsyncCompletedEventArgs and carries no
     ''' result.
@@ -682,6 +690,10 @@ Namespace WBLicenseKey
             End Get
         End Property
     End Class
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.42")>  _
+    Public Delegate Sub ReleaseKeyByComputerKeyCompletedEventHandler(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
     
     ''' <summary>
     ''' Handler signature for EnableGeneric completion.
