@@ -110,7 +110,6 @@ Module GlobalData
 
             Dim xml As New XmlDocument
             xml.LoadXml(MethodDetail)
-            xml.Save("c:\result.xml")
             Dim STATUS As String = xml.SelectSingleNode("//STATUS").InnerText
             Dim hresult As String = xml.SelectSingleNode("//HRESULT").InnerText
 

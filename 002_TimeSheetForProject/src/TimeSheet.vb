@@ -20,7 +20,7 @@ Public Class TimeSheet
             setDate()
             SetupGrid()
             If load Then
-                Dim Data As DataSet = GlobalData.LoadAssignmentFromPds(DateTimePicker1.Value, 7, True, True)
+                Dim Data As DataSet = GlobalData.LoadAssignmentFromPds(DateTimePicker1.Value, My.Settings.TimeSheetDays, False, True)
                 If Not IsNothing(Data) Then
                     FetchData(Data.Tables(0), Data.Tables(2))
                     MakeTotal()
@@ -119,7 +119,6 @@ Public Class TimeSheet
                     If task <> "" Then
                         Dim theHour As String = C1TimeSheet.Rows(r)(kol + 15)
                         If Not theHour.Equals("") Then
-                            theHour = theHour.Replace(".", ",")
                             total = CDbl(theHour) + total
                         End If
                     Else

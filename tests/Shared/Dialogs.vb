@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 
 ''' <summary>
 ''' Answers the modal windows that the code under test opens. Message boxes are recorded and
-''' answered in turn (OK when no answer is queued); a window with a given name is handed once to
+''' answered in turn (OK when no answer is queued); a window with a given name or type name is handed once to
 ''' the test's own action, which may click its buttons. The action runs outside the timer's tick, so
 ''' the windows it opens in turn are answered too.
 ''' </summary>
@@ -31,9 +31,9 @@ Friend Class Dialogs
                 handled.Add(f)
                 Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
                 f.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
-            ElseIf actions.ContainsKey(f.Name) Then
+            ElseIf actions.ContainsKey(f.Name) OrElse actions.ContainsKey(f.GetType().Name) Then
                 handled.Add(f)
-                f.BeginInvoke(actions(f.Name), f)
+                f.BeginInvoke(If(actions.ContainsKey(f.Name), actions(f.Name), actions(f.GetType().Name)), f)
             End If
         Next
     End Sub
