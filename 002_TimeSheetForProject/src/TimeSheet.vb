@@ -494,7 +494,7 @@ Public Class TimeSheet
         Try
             If isChanged() Then
                 Dim threeL As MsgBoxResult = MsgBox("Timesheet Changed. Do you want to save the changes to project server 2003 ?", vbYesNoCancel, "Save")
-                If threeL = vbYes Then saveNow() Else If threeL = vbCancel Then save = False Else saveNow()
+                If threeL = vbYes Then saveNow() Else If threeL = vbCancel Then save = False
             End If
             If save Then
                 If number > 0 Or number < 0 Then DateTimePicker1.Value = DateAdd(DateInterval.Day, number, DateTimePicker1.Value)

@@ -28,7 +28,7 @@ Namespace PlexityHide.GTP
         Private printFirst, printCount As Integer
         Private Shared ReadOnly defaultLayout As New TimeItemLayout
 
-        Public Sub New()
+        Private Sub New()
             SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer Or
                      ControlStyles.UserPaint Or ControlStyles.ResizeRedraw, True)
             DateScaler = New DateScaler(Me)
@@ -130,7 +130,20 @@ Namespace PlexityHide.GTP
             Dim gw = If(gridWidth <= 1, 0, Math.Max(0, Math.Min(gridWidth, bounds.Width - Math.Max(0, minTimeWidth))))
             Dim fit = Math.Max(1, (bounds.Height - headerH) \ RowHeight())
             Dim count = Math.Max(0, Math.Min(fit, rows.Count - printFirst))
-            DrawChart(graphics, bounds, gw, rows, printFirst, count)
+            If Type.GetType("Mono.Runtime") Is Nothing Then
+                DrawChart(graphics, bounds, gw, rows, printFirst, count)
+            Else
+                ' Mono's printer output misplaces text drawn on the page (positions x 100/72, clipped
+                ' away), so the page is drawn on a picture, 2 pixels per 1/100 inch, then printed.
+                Using bmp As New Bitmap(Math.Max(1, bounds.Width * 2), Math.Max(1, bounds.Height * 2))
+                    bmp.SetResolution(100, 100)
+                    Using g = Graphics.FromImage(bmp)
+                        g.ScaleTransform(2, 2)
+                        DrawChart(g, New Rectangle(0, 0, bounds.Width, bounds.Height), gw, rows, printFirst, count)
+                    End Using
+                    graphics.DrawImage(bmp, bounds)
+                End Using
+            End If
             graphics.DrawRectangle(Pens.Gray, bounds)
             printCount = Math.Max(printCount, count)
             hasMorePages = Not lastOfSet OrElse printFirst + count < rows.Count
