@@ -39,6 +39,16 @@ Friend Class Dialogs
     End Sub
 
     ''' <summary>
+    ''' Clicks the button with the given text on a window, as its user would.
+    ''' </summary>
+    Public Shared Sub ClickButton(ByVal window As Control, ByVal text As String)
+        For Each c As Control In window.Controls
+            If TypeOf c Is Button AndAlso c.Text = text Then CType(c, Button).PerformClick() : Exit Sub
+            ClickButton(c, text)
+        Next
+    End Sub
+
+    ''' <summary>
     ''' Lets the windows shown without a modal loop of their own process their messages until the
     ''' condition holds.
     ''' </summary>
