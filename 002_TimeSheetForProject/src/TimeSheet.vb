@@ -5,6 +5,10 @@ Imports C1.Win.C1FlexGrid
 Public Class TimeSheet
 
     Private loaded As Boolean = False
+    ''' <summary>
+    ''' The picked date whose period the grid shows; saves write to that period's days.
+    ''' </summary>
+    Private shownDate As Date
 
     Private Sub TimeSheet_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
@@ -19,6 +23,7 @@ Public Class TimeSheet
             Me.Text = "Time Sheet for " + My.Settings.ProjectUserName
             setDate()
             SetupGrid()
+            shownDate = DateTimePicker1.Value
             If load Then
                 Dim Data As DataSet = GlobalData.LoadAssignmentFromPds(DateTimePicker1.Value, My.Settings.TimeSheetDays, False, True)
                 If Not IsNothing(Data) Then
@@ -122,8 +127,9 @@ Public Class TimeSheet
                             total = CDbl(theHour) + total
                         End If
                     Else
-                        ' A header row ends the previous group. A group whose sum is 0 writes
-                        ' nothing, so its project row keeps whatever value it already held.
+                        ' A header row ends the previous group. A group whose sum is 0 leaves its
+                        ' project row empty that day.
+                        If lastrow > 0 Then C1TimeSheet.Rows(lastrow)(kol + 15) = ""
                         If lastrow > 0 And total > 0 Then
                             C1TimeSheet.Rows(lastrow)(kol + 15) = total
                             If C1TimeSheet.Rows(1)(kol + 15) = "" Then C1TimeSheet.Rows(1)(kol + 15) = "0"
@@ -137,6 +143,7 @@ Public Class TimeSheet
                 Next
 
                 ' The last project has no header row after it, so its sum is written here.
+                If lastrow > 0 Then C1TimeSheet.Rows(lastrow)(kol + 15) = ""
                 If total > 0 Then
                     C1TimeSheet.Rows(lastrow)(kol + 15) = total
                     If C1TimeSheet.Rows(1)(kol + 15) = "" Then C1TimeSheet.Rows(1)(kol + 15) = "0"
@@ -202,7 +209,7 @@ Public Class TimeSheet
                         projektrow2.AllowEditing = False
                         projektrow2.StyleNew.BackColor = Color.Orange
                     End If
-                    Dim itemnumber As Integer = Projects.FindString(dr.Item("ProjectName"))
+                    Dim itemnumber As Integer = Projects.FindStringExact(dr.Item("ProjectName"))
                     If itemnumber = -1 Then Projects.Items.Add(dr.Item("ProjectName"))
                     newrow(1) = dr.Item("TaskName") : valt(1) = dr.Item("TaskName")
                     ' Server work values are in 1/60000 of an hour, so 90000 becomes 1.5 hours.
@@ -289,10 +296,8 @@ Public Class TimeSheet
         Try
 
 
-            Calenderdataleft.Text = GlobalData.FindFirstDay(DateTimePicker1.Value)
-            Calenderdataleft.Text = Calenderdataleft.Text.Substring(0, 10)
-            Calenderdatalright.Text = DateAdd(DateInterval.Day, My.Settings.TimeSheetDays - 1, GlobalData.FindFirstDay(DateTimePicker1.Value))
-            Calenderdatalright.Text = Calenderdatalright.Text.Substring(0, 10)
+            Calenderdataleft.Text = GlobalData.FindFirstDay(DateTimePicker1.Value).ToShortDateString
+            Calenderdatalright.Text = DateAdd(DateInterval.Day, My.Settings.TimeSheetDays - 1, GlobalData.FindFirstDay(DateTimePicker1.Value)).ToShortDateString
         Catch ex As Exception
 
         End Try
@@ -300,7 +305,7 @@ Public Class TimeSheet
     End Sub
     Private Sub DateTimePicker1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DateTimePicker1.ValueChanged
         setDate()
-        change(0)
+        If DateTimePicker1.Value <> shownDate Then change(0)
     End Sub
 
     ''' <summary>
@@ -375,9 +380,10 @@ Public Class TimeSheet
 
     ''' <summary>
     ''' Sends one assignment per call. It sends either remaining work (remaing True) or the
-    ''' non-empty day cells of this row as timephased data.
+    ''' non-empty day cells of this row as timephased data. Returns True when the server saved it.
     ''' </summary>
-    Private Sub saveTimeSheet(ByVal wrow As Integer, Optional ByVal remaing As Boolean = False)
+    Private Function saveTimeSheet(ByVal wrow As Integer, Optional ByVal remaing As Boolean = False) As Boolean
+        saveTimeSheet = False
         Try
             Dim request As String = "<Request>" & _
         "<AssignmentsSave>" & _
@@ -395,11 +401,11 @@ Public Class TimeSheet
             Else
                 Dim assignmentType As String = "1"
                 ' Rows whose column 6 is not "Hours" are overtime rows and are sent as type 2.
-                ' With overtime off, every row is sent as type 1.
-                If ovtTime.Checked Then If Not C1TimeSheet(wrow, 6).ToString.Equals(("Hours")) Then assignmentType = "2"
+                ' With overtime off, every row is a Hours row and is sent as type 1.
+                If Not C1TimeSheet(wrow, 6).ToString.Equals(("Hours")) Then assignmentType = "2"
 
                 request += "<TimephasedDataSegments>"
-                Dim firstDate As Date = GlobalData.FindFirstDay(DateTimePicker1.Value)
+                Dim firstDate As Date = GlobalData.FindFirstDay(shownDate)
                 For [cdate] As Integer = 0 To My.Settings.TimeSheetDays - 1
                     ' Empty day cells are skipped, so a cleared cell sends nothing for that day.
                     If Not CStr(C1TimeSheet(wrow, 15 + [cdate])) = "" Then
@@ -430,7 +436,7 @@ Public Class TimeSheet
                 MsgBox("Could not access Projecterver due to missing or incorrect access information.")
                 Dim settings As New PDSSetting
                 settings.ShowDialog()
-                Exit Sub
+                Exit Function
             End If
 
             Dim xml As New Xml.XmlDocument()
@@ -445,6 +451,7 @@ Public Class TimeSheet
             ' shown.
             If inner1.Equals("0") And inner2.Equals("0") Then
                 setHourColor()
+                saveTimeSheet = True
             Else
                 'If changes are pending on the task project sends then.
                 'Value="106" And Type="StatusManagerUpdatesPending"
@@ -454,7 +461,7 @@ Public Class TimeSheet
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
-    End Sub
+    End Function
 
     Private Sub TimeSheet_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         Try
@@ -469,17 +476,17 @@ Public Class TimeSheet
     End Sub
     ''' <summary>
     ''' Column 9 marks a changed remaining work value and column 8 changed day hours, so a row with
-    ''' both flags is sent twice. Both flags are cleared whatever each save returned, and the
-    ''' function always returns True.
+    ''' both flags is sent twice. A flag is cleared when its save succeeds, and the function returns
+    ''' True when no change is left unsaved.
     ''' </summary>
     Private Function saveNow(Optional ByVal changed As Boolean = True) As Boolean
         saveNow = True
         Try
             For r As Integer = 1 To C1TimeSheet.Rows.Count - 1
-                If C1TimeSheet.Item(r, 9) = "X" Then saveTimeSheet(r, True)
-                If C1TimeSheet.Item(r, 8) = "X" Then saveTimeSheet(r)
-                C1TimeSheet.Item(r, 8) = "" : C1TimeSheet.Item(r, 9) = ""
+                If C1TimeSheet.Item(r, 9) = "X" AndAlso saveTimeSheet(r, True) Then C1TimeSheet.Item(r, 9) = ""
+                If C1TimeSheet.Item(r, 8) = "X" AndAlso saveTimeSheet(r) Then C1TimeSheet.Item(r, 8) = ""
             Next
+            saveNow = Not isChanged()
         Catch ex As Exception
         End Try
     End Function
@@ -487,18 +494,20 @@ Public Class TimeSheet
     ''' <summary>
     ''' number is a day offset, and 0 just reloads. Setting DateTimePicker1.Value raises
     ''' ValueChanged, which calls change(0). That reloads the sheet, and the reload below runs again
-    ''' after it.
+    ''' after it. Cancel, or a save that fails, keeps the sheet and puts the picker back on its date.
     ''' </summary>
     Private Sub change(ByVal number As Integer)
         Dim save As Boolean = True
         Try
             If isChanged() Then
                 Dim threeL As MsgBoxResult = MsgBox("Timesheet Changed. Do you want to save the changes to project server 2003 ?", vbYesNoCancel, "Save")
-                If threeL = vbYes Then saveNow() Else If threeL = vbCancel Then save = False
+                If threeL = vbYes Then save = saveNow() Else If threeL = vbCancel Then save = False
             End If
             If save Then
                 If number > 0 Or number < 0 Then DateTimePicker1.Value = DateAdd(DateInterval.Day, number, DateTimePicker1.Value)
                 reloadSheet(autoread.Checked)
+            Else
+                DateTimePicker1.Value = shownDate
             End If
             setHourColor()
         Catch ex As Exception
@@ -522,6 +531,7 @@ Public Class TimeSheet
 
 
     Private Sub ovtTime_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ovtTime.CheckedChanged
+        If isChanged() AndAlso MsgBox("Timesheet Changed. Do you want to save the changes to project server 2003 ?", vbYesNo, "Save") = vbYes Then saveNow()
         My.Settings.sheetovertime = ovtTime.Checked
         My.Settings.Save()
         reloadSheet(autoread.Checked)
@@ -529,13 +539,13 @@ Public Class TimeSheet
     End Sub
 
     ''' <summary>
-    ''' Only the column 8 flag counts here.
+    ''' Changed day hours (column 8) and changed remaining work (column 9) both count.
     ''' </summary>
     Private Function isChanged() As Boolean
         isChanged = False
         Try
             For r As Integer = 1 To C1TimeSheet.Rows.Count - 1
-                If C1TimeSheet(r, 8) = "X" Then isChanged = True : Exit For
+                If C1TimeSheet(r, 8) = "X" Or C1TimeSheet(r, 9) = "X" Then isChanged = True : Exit For
             Next
         Catch ex As Exception
 
@@ -558,8 +568,7 @@ Public Class TimeSheet
                 Exit Sub
             End If
 
-            ' A remaining work edit sets only the column 9 flag. isChanged does not read that
-            ' flag, so such edits never raise the save prompt.
+            ' A remaining work edit sets only the column 9 flag.
             If e.Col = 5 Then
                 C1TimeSheet.Item(e.Row, 9) = "X"
             Else
@@ -702,10 +711,12 @@ Public Class TimeSheet
 
 
     ''' <summary>
-    ''' Changing the period always reads from the server, whatever Automatic read is set to.
+    ''' Changing the period always reads from the server, whatever Automatic read is set to. Unsaved
+    ''' changes are offered for saving first.
     ''' </summary>
     Private Sub dayperiod_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dayperiod.SelectedIndexChanged
         Try
+            If isChanged() AndAlso MsgBox("Timesheet Changed. Do you want to save the changes to project server 2003 ?", vbYesNo, "Save") = vbYes Then saveNow()
             My.Settings.TimeSheetDays = dayperiod.SelectedItem
             My.Settings.Save()
             setDate()

@@ -79,6 +79,11 @@ Public Class TimeSheetTests
 
             Edit(grid, training, 5, "30")
             Assert.Equal("X", grid(training, 9))
+            ' A project's only hours of a day set to 0 leave its row empty that day.
+            Dim pages As Integer = RowOf(grid, "Page templates"), intranet As Integer = RowOf(grid, "Intranet Relaunch")
+            Edit(grid, pages, 15, "0")
+            Assert.Equal("", CStr(grid(intranet, 15)))
+            Assert.Equal(8.0, CDbl(grid(intranet, 22)))
             Edit(grid, migration, 15, "3")
             Assert.Equal("X", grid(migration, 8))
             Assert.Equal(5.0, CDbl(grid(RowOf(grid, "ERP Upgrade"), 15)))
@@ -95,6 +100,15 @@ Public Class TimeSheetTests
             Dim grid As C1FlexGrid = sheet.C1TimeSheet
             Edit(grid, RowOf(grid, "Data migration"), 17, "5")
             Edit(grid, RowOf(grid, "Data migration"), 5, "55")
+            ' A save the server refuses keeps the changes for the next save.
+            Settings.ProjectPassword = "wrong"
+            dialogs.OnForm("PDSSetting", Sub(f) f.Close())
+            Click(sheet.imgsaveme)
+            Assert.Contains("Could not access Projecterver due to missing or incorrect access information.", dialogs.Messages)
+            Assert.DoesNotContain("All Hours are saved...", dialogs.Messages)
+            Assert.Equal("X", grid(RowOf(grid, "Data migration"), 8))
+            Assert.Equal("X", grid(RowOf(grid, "Data migration"), 9))
+            Settings.ProjectPassword = "anna2003"
             Click(sheet.imgsaveme)
             Assert.Contains("All Hours are saved...", dialogs.Messages)
             Dim migration As Integer = RowOf(grid, "Data migration")
@@ -115,6 +129,29 @@ Public Class TimeSheetTests
             Click(sheet.PictureBox2)
             Assert.Equal(#12/23/2026#, sheet.DateTimePicker1.Value.Date)
             Assert.Contains("WUID=""1005"" Day=""2026-12-17"" Type=""1"" Value=""120000""", File.ReadAllText(server.DataFile))
+
+            ' A remaining work change asks too; a date picked and cancelled goes back, and Yes saves
+            ' the days shown, not those of the picked date.
+            migration = RowOf(grid, "Data migration")
+            Edit(grid, migration, 5, "40")
+            dialogs.Answers.Enqueue(DialogResult.Cancel)
+            Click(sheet.PictureBox1)
+            Assert.StartsWith("Timesheet Changed.", dialogs.Messages.Last())
+            Assert.Equal(#12/23/2026#, sheet.DateTimePicker1.Value.Date)
+            Edit(grid, migration, 15, "7")
+            Dim asked As Integer = dialogs.Messages.Count
+            dialogs.Answers.Enqueue(DialogResult.Cancel)
+            sheet.DateTimePicker1.Value = #1/6/2027#
+            Assert.Equal(asked + 1, dialogs.Messages.Count)
+            Assert.Equal(#12/23/2026#, sheet.DateTimePicker1.Value.Date)
+            Assert.Equal("7", grid(migration, 15))
+            dialogs.Answers.Enqueue(DialogResult.Yes)
+            sheet.DateTimePicker1.Value = #1/6/2027#
+            Assert.Equal("Mon-4", grid(0, 15))
+            Dim saved As String = File.ReadAllText(server.DataFile)
+            Assert.Contains("WUID=""1005"" Day=""2026-12-21"" Type=""1"" Value=""420000""", saved)
+            Assert.DoesNotContain("Day=""2027-01-04""", saved)
+            Assert.Contains("WUID=""1005"" Resource=""Anna Berg"" Project=""2"" Task=""1"" TrackingMode=""1"" RemainingWork=""2400000""", saved)
             sheet.Close()
         End Using
     End Sub
@@ -141,17 +178,21 @@ Public Class TimeSheetTests
 
     <Fact>
     Public Sub PeriodNavigationAndCollapse()
-        Using server As New StandInServer
+        Using server As New StandInServer, dialogs As New Dialogs
             UseServer(server)
             Dim sheet As TimeSheet = OpenSheet(#12/9/2026#)
             Dim grid As C1FlexGrid = sheet.C1TimeSheet
+            ' A changed sheet asks before the period changes; Yes saves it first.
+            Edit(grid, RowOf(grid, "Page templates"), 15, "4")
+            dialogs.Answers.Enqueue(DialogResult.Yes)
             sheet.dayperiod.SelectedItem = "14"
+            Assert.StartsWith("Timesheet Changed.", dialogs.Messages.Single())
             Assert.Equal(15 + 14 + 1, grid.Cols.Count)
             Assert.Equal("Mon-7", grid(0, 15))
             Dim pages As Integer = RowOf(grid, "Page templates")
-            Assert.Equal(3.0, CDbl(grid(pages, 15)))
+            Assert.Equal(4.0, CDbl(grid(pages, 15)))
             Assert.Equal(2.0, CDbl(grid(pages, 22)))
-            Assert.Equal(25.0, CDbl(grid(pages, 29)))
+            Assert.Equal(26.0, CDbl(grid(pages, 29)))
             Click(sheet.PictureBox2)
             Assert.Equal(#12/23/2026#, sheet.DateTimePicker1.Value.Date)
             Assert.Equal("Mon-21", grid(0, 15))
