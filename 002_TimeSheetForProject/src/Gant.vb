@@ -83,7 +83,7 @@ Public Class Gant
             For Each dr As DataRow In result
                 ' The list holds one entry per task name. Every filter matches on TaskName, so one
                 ' check covers tasks with that name in every project.
-                If TaskList.FindString(dr("TaskName")) = -1 Then
+                If TaskList.FindStringExact(dr("TaskName")) = -1 Then
                     ' New entries take their check state from Select All.
                     TaskList.Items.Add(dr("TaskName"), selectall.Checked)
                 End If
@@ -92,6 +92,7 @@ Public Class Gant
             FitToScreen()
     
         Catch ex As Exception
+            MsgBox("reload" + ex.Message)
         End Try
            Cursor = Cursors.Default
     End Sub
@@ -152,9 +153,9 @@ Public Class Gant
                 result += " TaskName='" & CStr(TaskList.CheckedItems(j)).Replace("'", "''") & "'"
             Next
             ' With nothing checked, this returns before the tree is cleared, so the old chart
-            ' stays visible.
+            ' stays visible. A period without tasks has nothing to check and empties the chart.
             If result.Length = 0 Then
-                MsgBox("Please select one or more tasks...", MsgBoxStyle.Information)
+                If TaskList.Items.Count = 0 Then gantt1.Grid.GridStructure.RootNodes.Clear() Else MsgBox("Please select one or more tasks...", MsgBoxStyle.Information)
                 Exit Try
             End If
             result = "(" & result & ") AND "
@@ -479,9 +480,10 @@ Public Class Gant
             psd.PageSettings = New System.Drawing.Printing.PageSettings()
             psd.PrinterSettings = New System.Drawing.Printing.PrinterSettings()
             psd.ShowNetwork = False
-            psd.ShowDialog()
+            If psd.ShowDialog() <> DialogResult.OK Then Exit Sub
 
             pd.PrinterSettings = psd.PrinterSettings ' copy the dialogs printer settings
+            pd.DefaultPageSettings = psd.PageSettings
 
 
             ' A new PrintDocument is made on each click, so its handlers are attached once per

@@ -46,11 +46,13 @@ Public Class GanttTests
 
     <Fact>
     Public Sub TaskListShowFinishedAndSelectAllFilterTheChart()
-        Using server As New StandInServer, dialogs As New Dialogs
+        Using server As New StandInServer(Function(d) d.Replace("Name=""IT relocation""", "Name=""Floor""")), dialogs As New Dialogs
             UseServer(server)
             Dim chart As Gantt = Nothing
             Dim screen As Gant = OpenChart(chart)
             Dim roots As GridNodes = chart.Grid.GridStructure.RootNodes
+            ' A name that begins another task's name is listed too.
+            Assert.Contains("Floor", screen.TaskList.Items.Cast(Of String)())
             screen.showfinished.Checked = False
             Assert.Equal({"Page templates", "Go-live"}, Names(roots(0).SubNodes))
             For i As Integer = 0 To screen.TaskList.Items.Count - 1
@@ -88,6 +90,15 @@ Public Class GanttTests
             screen.DateTimePickerFinish.Value = screen.DateTimePickerStart.Value
             screen.Button1.PerformClick()
             Assert.Equal({"Finish date must be minimum 2 days greater than start date. Please try again."}, dialogs.Messages)
+            ' A period without tasks empties the chart.
+            Using empty As New StandInServer(Function(d) d.Replace("Deleted=""0""", "Deleted=""1"""))
+                UseServer(empty)
+                screen.DateTimePickerFinish.Value = #12/31/2026#
+                screen.Button1.PerformClick()
+                Assert.Equal(0, chart.Grid.GridStructure.RootNodes.Count)
+                Assert.Equal("No Project is found in this period.", dialogs.Messages.Last())
+                Assert.Equal(2, dialogs.Messages.Count)
+            End Using
             screen.Close()
         End Using
     End Sub
@@ -99,13 +110,21 @@ Public Class GanttTests
             Dim chart As Gantt = Nothing
             Dim screen As Gant = OpenChart(chart)
             Dim document As PrintDocument = Nothing
-            dialogs.OnForm("DialogForm", Sub(f) Dialogs.ClickButton(f, "OK"))
             dialogs.OnForm("PrintPreviewDialog2", Sub(f)
                                                       document = CType(f, PrintPreviewDialog).Document
                                                       f.Close()
                                                   End Sub)
+            ' Cancel in page setup shows no preview.
+            dialogs.OnForm("DialogForm", Sub(f) Dialogs.ClickButton(f, "Cancel"))
+            Click(screen.PictureBox2)
+            Assert.Null(document)
+            dialogs.OnForm("DialogForm", Sub(f)
+                                             Landscape(f)
+                                             Dialogs.ClickButton(f, "OK")
+                                         End Sub)
             Click(screen.PictureBox2)
             Assert.NotNull(document)
+            Assert.True(document.DefaultPageSettings.Landscape)
             Dim pages As New PreviewPrintController
             document.PrintController = pages
             document.Print()
@@ -113,5 +132,12 @@ Public Class GanttTests
             Assert.Equal({#10/18/2026#, #3/13/2027#}, {chart.DateScaler.StartTime, chart.DateScaler.StopTime})
             screen.Close()
         End Using
+    End Sub
+
+    Private Shared Sub Landscape(ByVal window As Control)
+        For Each c As Control In window.Controls
+            If TypeOf c Is RadioButton AndAlso c.Text.Replace("&", "") = "Landscape" Then CType(c, RadioButton).Checked = True
+            Landscape(c)
+        Next
     End Sub
 End Class
