@@ -55,7 +55,7 @@ Public Class Rapportmonth
                     Dim hourRowAct As Hours.PWAHoursRow = myHours.PWAHours.NewPWAHoursRow
                     hourRowAct.ID = rowid
 
-                    hourRowAct.Start = CType(DateTimePickerStart.Value, String).Substring(0, 10) & " / " & CType(DateTimePickerFinish.Value, String).Substring(0, 10)
+                    hourRowAct.Start = DateTimePickerStart.Value.ToShortDateString & " / " & DateTimePickerFinish.Value.ToShortDateString
                     taskname = currentrow("ProjectName")
                     hourRowAct.ProjectName = taskname
                     taskname = currentrow("ResourceName")
@@ -82,7 +82,7 @@ Public Class Rapportmonth
                             Dim hoursAct As Double = CType(tempo(i)("Value"), Double) / 60000
                             If hoursAct > 0 Then
                                 Total = Total + hoursAct
-                                hourRowAct.ActualHours = hoursAct
+                                hourRowAct.ActualHours += hoursAct
                             End If
                         End If
                         ' Overtime (type 2) counts only when the sheetovertime setting is on.
@@ -90,7 +90,7 @@ Public Class Rapportmonth
                             Dim hoursAct As Double = CType(tempo(i)("Value"), Double) / 60000
                             If hoursAct > 0 Then
                                 Total = Total + hoursAct
-                                hourRowAct.OvtActualHours = hoursAct
+                                hourRowAct.OvtActualHours += hoursAct
                             End If
 
                         End If
@@ -118,13 +118,13 @@ Public Class Rapportmonth
             Projects.Items.Add("All Projects")
             Dim rows() As DataRow = data.Select("TaskIsSummary=0 and TaskIsMilestone=0", "ProjectName")
             For Each row As DataRow In rows
-                If Projects.FindString(row("ProjectName")) < 0 Then
+                If Projects.FindStringExact(row("ProjectName")) < 0 Then
                     Projects.Items.Add(row("ProjectName"))
                 End If
             Next
             Projects.SelectedIndex = 0
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
     Private Sub reloadSheet(Optional ByVal showrapport As Boolean = True)

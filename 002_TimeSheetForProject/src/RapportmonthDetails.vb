@@ -11,9 +11,9 @@ Public Class RapportmonthDetails
             ' The layout file is chosen only here at load, so a change to the overtime setting
             ' takes effect when the form is reopened.
             If My.Settings.sheetovertime = False Then
-                rDef.Load(Application.StartupPath + "\ReportTopDetails.xml")
-            Else
                 rDef.Load(Application.StartupPath + "\ReportTopDetailsNoovt.xml")
+            Else
+                rDef.Load(Application.StartupPath + "\ReportTopDetails.xml")
             End If
             Dim offset As Long
             'Set Start to first day of the month
@@ -47,12 +47,13 @@ Public Class RapportmonthDetails
             Projects.Items.Add("All Projects")
             Dim rows as DataRow()=data.Select("TaskIsSummary=0 and TaskIsMilestone=0","ProjectName")
             For Each dr As DataRow In rows
-                If (Projects.FindString(dr("ProjectName"))<0) Then
+                If (Projects.FindStringExact(dr("ProjectName"))<0) Then
                     Projects.Items.Add(dr("ProjectName"))
                 End If
             Next
             Projects.SelectedIndex = 0
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -81,7 +82,7 @@ Public Class RapportmonthDetails
                         I = I + 1
                         mr.ID = I
                         'Start and end dates for the query
-                        mr.Start = CStr(DateTimePickerStart.Value).Substring(0, 10) + " / " + CStr(DateTimePickerFinish.Value).Substring(0, 10)
+                        mr.Start = DateTimePickerStart.Value.ToShortDateString + " / " + DateTimePickerFinish.Value.ToShortDateString
                         mr.ProjectName = dr("ProjectName")
                         mr.ResourceName = dr("ResourceName")
                         mr.TaskName = dr("TaskName")

@@ -1,4 +1,6 @@
 Imports System.Drawing.Printing
+Imports System.Globalization
+Imports System.Threading
 Imports TimeSheetForProject
 
 ''' <summary>
@@ -19,29 +21,42 @@ Public Class ReportTests
 
     <Fact>
     Public Sub MonthReportListsTheHoursPerTaskForAllProjectsOrOne()
-        Using server As New StandInServer, dialogs As New Dialogs
-            UseServer(server)
-            Dim screen As New Rapportmonth
-            screen.DateTimePickerStart.Value = #12/10/2026#
-            screen.DateTimePickerFinish.Value = #12/10/2026#
-            screen.Show()
-            Assert.Equal({"All Projects", "ERP Upgrade", "Intranet Relaunch", "Office Move"}, screen.Projects.Items.Cast(Of String)().ToArray())
-            screen.View.PerformClick()
-            Dim tasks() As DataRow = Rows(screen.C1Report1)
-            Assert.Equal({"Data migration", "Test cycle", "Content inventory", "Page templates", "Floor plan", "IT relocation"}, tasks.Select(Function(r) CStr(r("TaskName"))).ToArray())
-            Assert.Equal({32.5D, 22.5D, 10D, 30D, 8D, 16D}, tasks.Select(Function(r) CDec(r("ActualWork"))).ToArray())
-            Assert.True(Pages(screen.C1PrintPreviewControl1.Document) >= 1)
+        Dim culture As CultureInfo = Thread.CurrentThread.CurrentCulture
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("en-US")
+        Try
+            Using server As New StandInServer, dialogs As New Dialogs
+                UseServer(server)
+                Dim screen As New Rapportmonth
+                screen.DateTimePickerStart.Value = #12/10/2026#
+                screen.DateTimePickerFinish.Value = #12/10/2026#
+                screen.Show()
+                Assert.Equal({"All Projects", "ERP Upgrade", "Intranet Relaunch", "Office Move"}, screen.Projects.Items.Cast(Of String)().ToArray())
+                screen.View.PerformClick()
+                Dim tasks() As DataRow = Rows(screen.C1Report1)
+                Assert.Equal({"Data migration", "Test cycle", "Content inventory", "Page templates", "Floor plan", "IT relocation"}, tasks.Select(Function(r) CStr(r("TaskName"))).ToArray())
+                Assert.Equal({32.5D, 22.5D, 10D, 30D, 8D, 16D}, tasks.Select(Function(r) CDec(r("ActualWork"))).ToArray())
+                Assert.Equal({32.5D, 22.5D, 10D, 30D, 8D, 16D}, tasks.Select(Function(r) CDec(r("ActualHours"))).ToArray())
+                Assert.Equal("12/1/2026 / 12/31/2026", tasks(0)("Start"))
+                Assert.True(Pages(screen.C1PrintPreviewControl1.Document) >= 1)
+                ' With overtime on, a task's overtime on two days adds up.
+                Settings.sheetovertime = True
+                screen.View.PerformClick()
+                Dim migration As DataRow = Rows(screen.C1Report1)(0)
+                Assert.Equal({32.5D, 4D, 36.5D}, {CDec(migration("ActualHours")), CDec(migration("OvtActualHours")), CDec(migration("ActualWork"))})
 
-            screen.Projects.SelectedItem = "Office Move"
-            screen.View.PerformClick()
-            Assert.Equal({"Floor plan", "IT relocation"}, Rows(screen.C1Report1).Select(Function(r) CStr(r("TaskName"))).ToArray())
+                screen.Projects.SelectedItem = "Office Move"
+                screen.View.PerformClick()
+                Assert.Equal({"Floor plan", "IT relocation"}, Rows(screen.C1Report1).Select(Function(r) CStr(r("TaskName"))).ToArray())
 
-            screen.DateTimePickerStart.Value = #6/1/2026#
-            screen.DateTimePickerFinish.Value = #6/30/2026#
-            screen.View.PerformClick()
-            Assert.Equal({"There are no data to show, please select different period."}, dialogs.Messages)
-            screen.Close()
-        End Using
+                screen.DateTimePickerStart.Value = #6/1/2026#
+                screen.DateTimePickerFinish.Value = #6/30/2026#
+                screen.View.PerformClick()
+                Assert.Equal({"There are no data to show, please select different period."}, dialogs.Messages)
+                screen.Close()
+            End Using
+        Finally
+            Thread.CurrentThread.CurrentCulture = culture
+        End Try
     End Sub
 
     <Fact>
