@@ -106,6 +106,9 @@ Module GlobalData
                 Fset = New PDSSetting
                 Fset.ShowDialog()
                 Return Nothing
+            ElseIf MethodDetail.StartsWith("ERROR:") Then
+                MsgBox(MethodDetail.Replace("ERROR:", ""))
+                Return Nothing
             End If
 
             Dim xml As New XmlDocument
@@ -130,6 +133,7 @@ Module GlobalData
 
 
         Catch ex As Exception
+                MsgBox(ex.Message)
                 Return Nothing
 
         End Try
@@ -182,8 +186,11 @@ Module GlobalData
 
             theResponse = DirectCast(httpS_Request2.GetResponse(), System.Net.HttpWebResponse)
             xmlDOC = New System.Xml.XmlDocument
-            xmlDOC.Load(theResponse.GetResponseStream)
-            theResponse.Close()
+            Try
+                xmlDOC.Load(theResponse.GetResponseStream)
+            Finally
+                theResponse.Close()
+            End Try
             sCookie = GetLogonStatus(xmlDOC)
             If sCookie.Length < 10 Then
                 MessageBox.Show("Microsoft Project Server logon failed. " & vbCrLf & "Logon Status = " & sCookie, Application.ProductName)
@@ -234,7 +241,7 @@ Module GlobalData
 
 
         Catch ex As Exception
-
+            Call Error_Handler(ex, className & ":" & methodName)
         Finally
 
             Call CloseConnection()
@@ -315,7 +322,7 @@ Module GlobalData
             SetProjectOwner = False
 
         Finally
-
+            Call CloseConnection()
         End Try
     End Function
     Public Sub installedSetup()
@@ -454,7 +461,7 @@ Module GlobalData
         getTimepahedataApproved = "select distinct   WRES_ID_MGR,r.Res_Name,task_Name,WWORK_TYPE,res_EUID,task_UID,WASSN_ACTUALS_PENDING,WASSN_UPDATE_STATUS, WWORK_START,WWORK_FINISH,   datediff(day, WWORK_START, WWORK_FINISH)+1 as wd,"
         getTimepahedataApproved = getTimepahedataApproved & " WWORK_VALUE / 60000 as WWORK_VALUE,   PROJ_ID,p.WPROJ_ID from "
         getTimepahedataApproved = getTimepahedataApproved & " MSP_WEB_WORK w,MSP_WEB_RESOURCES r, MSP_WEB_ASSIGNMENTS a,MSP_WEB_PROJECTS p where  a.WPROJ_ID = p.WPROJ_ID and   a.WASSN_ID = w.WASSN_ID and   r.WRES_ID = a.WRES_ID and WASSN_DELETED_IN_PROJ=0 and p.PROJ_ID= " & DBUniqeID
-        getTimepahedataApproved = getTimepahedataApproved & " and   w.WWORK_TYPE <>0 and   ('" & start.Year & IIf(start.Month < 10, "0" + start.Month.ToString, start.Month.ToString) & IIf(start.Day < 10, "0" + start.Day.ToString, start.Day.ToString) & "' <= WWORK_FINISH or '" & finish.Year & IIf(finish.Month < 10, "0" + finish.Month.ToString, finish.Month.ToString) & IIf(finish.Day < 10, "0" + finish.Day.ToString, finish.Day.ToString) & "'>= WWORK_START) "
+        getTimepahedataApproved = getTimepahedataApproved & " and   w.WWORK_TYPE <>0 and   ('" & start.Year & IIf(start.Month < 10, "0" + start.Month.ToString, start.Month.ToString) & IIf(start.Day < 10, "0" + start.Day.ToString, start.Day.ToString) & "' <= WWORK_FINISH and '" & finish.Year & IIf(finish.Month < 10, "0" + finish.Month.ToString, finish.Month.ToString) & IIf(finish.Day < 10, "0" + finish.Day.ToString, finish.Day.ToString) & "'>= WWORK_START) "
         If TaskUIID > 0 Then getTimepahedataApproved = getTimepahedataApproved & " and Task_ID=" & TaskUIID
         If RES_UIID > 0 Then getTimepahedataApproved = getTimepahedataApproved & " and RES_EUID=" & RES_UIID
         getTimepahedataApproved = getTimepahedataApproved & " order by   WWORK_START"
@@ -465,9 +472,12 @@ Module GlobalData
         getTimephasedatainMSP = "select  " + wField + ",AssignmentTimeStart from msp_Assignments inner join MSP_VIEW_PROJ_ASSN_TP_BY_DAY on proj_ID=ProjectUniqueID and AssignmentUniqueID=ASSN_UID "
         getTimephasedatainMSP = getTimephasedatainMSP + " where task_UID=" + Task_UID.ToString + " and msp_Assignments.RES_UID=(select RES_UID from MSP_resources where res_ID =" + RES_UID.ToString + " and proj_ID=" + Proj_ID.ToString + ")  "
         getTimephasedatainMSP = getTimephasedatainMSP + " and proj_ID= " + Proj_ID.ToString
-        getTimephasedatainMSP = getTimephasedatainMSP + " and (AssignmentTimeStart>='" & sDate.Year & IIf(sDate.Month < 10, "0" + sDate.Month.ToString, sDate.Month.ToString) & IIf(sDate.Day < 10, "0" + sDate.Day.ToString, sDate.Day.ToString) & "' or AssignmentTimeFinish <='" & fDate.Year & IIf(fDate.Month < 10, "0" + fDate.Month.ToString, fDate.Month.ToString) & IIf(fDate.Day < 10, "0" + fDate.Day.ToString, fDate.Day.ToString) & "')"
-        If EventLog.Exists(strProgram) = False Then EventLog.CreateEventSource(strProgram, strProgram)
-        EventLog.WriteEntry(strProgram, getTimephasedatainMSP, EventLogEntryType.Error)
+        getTimephasedatainMSP = getTimephasedatainMSP + " and (AssignmentTimeStart>='" & sDate.Year & IIf(sDate.Month < 10, "0" + sDate.Month.ToString, sDate.Month.ToString) & IIf(sDate.Day < 10, "0" + sDate.Day.ToString, sDate.Day.ToString) & "' and AssignmentTimeFinish <='" & fDate.Year & IIf(fDate.Month < 10, "0" + fDate.Month.ToString, fDate.Month.ToString) & IIf(fDate.Day < 10, "0" + fDate.Day.ToString, fDate.Day.ToString) & "')"
+        Try
+            If EventLog.Exists(strProgram) = False Then EventLog.CreateEventSource(strProgram, strProgram)
+            EventLog.WriteEntry(strProgram, getTimephasedatainMSP, EventLogEntryType.Information)
+        Catch ex As Exception
+        End Try
     End Function
     ''' <summary>
     ''' 'reuntrn -1 if the command could not be execute

@@ -148,7 +148,7 @@ Partial Class PDSSetting
         Me.dbPassword.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
         Me.dbPassword.Size = New System.Drawing.Size(131, 20)
         Me.dbPassword.TabIndex = 7
-        Me.dbPassword.Text = "MsprojectServerUser"
+        Me.dbPassword.Text = ""
         '
         'Label3
         '

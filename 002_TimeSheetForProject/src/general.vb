@@ -37,10 +37,10 @@ Module general
                 End If
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
-        ' Any exception above is swallowed, leaving the dataset empty so this returns Nothing; the
-        ' project list is the third table produced by ReadXml.
+        ' After an exception above the dataset is empty, so this returns Nothing; the project list
+        ' is the third table produced by ReadXml.
         If projectws.Tables.Count < 3 Then
             Return Nothing
         End If
