@@ -8,7 +8,7 @@ cd "$(dirname "$0")"
 dotnet build TimeSheetForProject.slnx -nologo -v q
 ! command -v cupsd >/dev/null || stubs/printer.sh
 port=${PORT:-8088}
-bin=002_TimeSheetForProject/src/bin/Debug/net48
+bin=TimeSheetForProject/bin/Debug/net48
 sed -i "s#<value>http://[^<]*/\(Service.asmx\|QlmService.asmx\)</value>#<value>http://127.0.0.1:$port/\1</value>#" $bin/TimeSheetForProject.exe.config
 mono stubs/ProjectServer/bin/Debug/net48/ProjectServer.exe "$port" > stubs/ProjectServer/bin/server.log 2>&1 &
 trap "kill $!" EXIT
