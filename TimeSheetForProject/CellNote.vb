@@ -25,7 +25,7 @@ Public Class CellNote
     ''' </summary>
     Public ReadOnly Property Task() As String
         Get
-            Return CStr(grid(row, 1))
+            Return CStr(grid(row, SheetCount.TaskName))
         End Get
     End Property
 End Class

@@ -46,9 +46,9 @@ Public Class TimeSheet
     ''' </summary>
     Private Sub MakeTotal()
         Try
-            C1TimeSheet.Cols(0).Visible = False
+            C1TimeSheet.Cols(SheetCount.ProjectName).Visible = False
             C1TimeSheet.Tree.Style = C1.Win.C1FlexGrid.TreeStyleFlags.Simple
-            C1TimeSheet.Tree.Column = 1
+            C1TimeSheet.Tree.Column = SheetCount.TaskName
             C1TimeSheet.Subtotal(C1.Win.C1FlexGrid.AggregateEnum.Sum, 0, 0, 0, "{0}")
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -72,7 +72,7 @@ Public Class TimeSheet
             ' If the saved value is True, setting Checked raises ovtTime_CheckedChanged, which
             ' saves and reloads the sheet before the reload below.
             ovtTime.Checked = My.Settings.sheetovertime
-            C1TimeSheet.Cols(6).Visible = My.Settings.sheetovertime
+            C1TimeSheet.Cols(SheetCount.Type).Visible = My.Settings.sheetovertime
             reloadSheet(autoread.Checked)
             Dim manager As New CellNoteManager(C1TimeSheet) : setHourColor()
             loaded = True
@@ -89,11 +89,11 @@ Public Class TimeSheet
         Try
             For r As Integer = 1 To C1TimeSheet.Rows.Count - 1
                 If C1TimeSheet.Rows(r).Node.Level = 1 Then C1TimeSheet.Rows(r).Node.Collapsed = My.Settings.TimeSheetCollapsed
-                If IsNumeric(C1TimeSheet(r, 2)) Then
-                    Dim t As Integer = CInt(C1TimeSheet(r, 12))
+                If IsNumeric(C1TimeSheet(r, SheetCount.WUID)) Then
+                    Dim t As Integer = CInt(C1TimeSheet(r, SheetCount.taskupdated))
                     Dim c As Drawing.Color = Drawing.Color.Gray
                     If t = 1 Then c = Drawing.Color.Blue
-                    C1TimeSheet.GetCellRange(r, 15, r, 15 + (My.Settings.TimeSheetDays - 1)).StyleNew.ForeColor = c
+                    C1TimeSheet.GetCellRange(r, SheetCount.Calenderstart, r, SheetCount.Calenderstart + (My.Settings.TimeSheetDays - 1)).StyleNew.ForeColor = c
                 ElseIf r = 1 Then
                     Dim cr As CellRange = C1TimeSheet.GetCellRange(1, 0, 1, C1TimeSheet.Cols.Count - 1)
                     cr.StyleNew.Font = New Font(C1TimeSheet.Font, FontStyle.Bold)
@@ -118,24 +118,24 @@ Public Class TimeSheet
             ' Day d lives in column 15 + d. With a 14-day period that is columns 15 to 28, and the
             ' row total goes in column 29.
             For kol As Integer = 0 To My.Settings.TimeSheetDays - 1
-                C1TimeSheet.Rows(1)(kol + 15) = ""
+                C1TimeSheet.Rows(1)(kol + SheetCount.Calenderstart) = ""
                 For r As Integer = 2 To C1TimeSheet.Rows.Count - 1
-                    Dim task As String = C1TimeSheet.Rows(r)(2)
+                    Dim task As String = C1TimeSheet.Rows(r)(SheetCount.WUID)
                     If task <> "" Then
-                        Dim theHour As String = C1TimeSheet.Rows(r)(kol + 15)
+                        Dim theHour As String = C1TimeSheet.Rows(r)(kol + SheetCount.Calenderstart)
                         If Not theHour.Equals("") Then
                             total = CDbl(theHour) + total
                         End If
                     Else
                         ' A header row ends the previous group. A group whose sum is 0 leaves its
                         ' project row empty that day.
-                        If lastrow > 0 Then C1TimeSheet.Rows(lastrow)(kol + 15) = ""
+                        If lastrow > 0 Then C1TimeSheet.Rows(lastrow)(kol + SheetCount.Calenderstart) = ""
                         If lastrow > 0 And total > 0 Then
-                            C1TimeSheet.Rows(lastrow)(kol + 15) = total
-                            If C1TimeSheet.Rows(1)(kol + 15) = "" Then C1TimeSheet.Rows(1)(kol + 15) = "0"
-                            Dim h As Double = CDbl(C1TimeSheet.Rows(1)(kol + 15))
+                            C1TimeSheet.Rows(lastrow)(kol + SheetCount.Calenderstart) = total
+                            If C1TimeSheet.Rows(1)(kol + SheetCount.Calenderstart) = "" Then C1TimeSheet.Rows(1)(kol + SheetCount.Calenderstart) = "0"
+                            Dim h As Double = CDbl(C1TimeSheet.Rows(1)(kol + SheetCount.Calenderstart))
                             h = h + total
-                            C1TimeSheet.Rows(1)(kol + 15) = CStr(h)
+                            C1TimeSheet.Rows(1)(kol + SheetCount.Calenderstart) = CStr(h)
                             total = 0
                         End If
                         lastrow = r
@@ -143,13 +143,13 @@ Public Class TimeSheet
                 Next
 
                 ' The last project has no header row after it, so its sum is written here.
-                If lastrow > 0 Then C1TimeSheet.Rows(lastrow)(kol + 15) = ""
+                If lastrow > 0 Then C1TimeSheet.Rows(lastrow)(kol + SheetCount.Calenderstart) = ""
                 If total > 0 Then
-                    C1TimeSheet.Rows(lastrow)(kol + 15) = total
-                    If C1TimeSheet.Rows(1)(kol + 15) = "" Then C1TimeSheet.Rows(1)(kol + 15) = "0"
-                    Dim h As Double = CDbl(C1TimeSheet.Rows(1)(kol + 15))
+                    C1TimeSheet.Rows(lastrow)(kol + SheetCount.Calenderstart) = total
+                    If C1TimeSheet.Rows(1)(kol + SheetCount.Calenderstart) = "" Then C1TimeSheet.Rows(1)(kol + SheetCount.Calenderstart) = "0"
+                    Dim h As Double = CDbl(C1TimeSheet.Rows(1)(kol + SheetCount.Calenderstart))
                     h = h + total
-                    C1TimeSheet.Rows(1)(kol + 15) = CStr(h)
+                    C1TimeSheet.Rows(1)(kol + SheetCount.Calenderstart) = CStr(h)
                     total = 0
                 End If
             Next
@@ -158,10 +158,10 @@ Public Class TimeSheet
             For r As Integer = 1 To C1TimeSheet.Rows.Count - 1
                 total = 0
                 For kol As Integer = 0 To My.Settings.TimeSheetDays - 1
-                    Dim stringhour As String = C1TimeSheet.Rows(r)(kol + 15)
+                    Dim stringhour As String = C1TimeSheet.Rows(r)(kol + SheetCount.Calenderstart)
                     If Not stringhour.Equals("") Then total = CDbl(stringhour) + total
                 Next
-                C1TimeSheet.Rows(r)(15 + My.Settings.TimeSheetDays) = total
+                C1TimeSheet.Rows(r)(SheetCount.Calenderstart + My.Settings.TimeSheetDays) = total
             Next
         Catch ex As Exception
             MsgBox("SetTotals" + ex.Message)
@@ -187,7 +187,7 @@ Public Class TimeSheet
             C1TimeSheet.Redraw = False
             ' VB array bounds are inclusive, so these arrays hold Cols.Count + 1 items.
             Dim newrow(C1TimeSheet.Cols.Count) As Object, valt(C1TimeSheet.Cols.Count) As Object
-            newrow(1) = "All Projects"
+            newrow(SheetCount.TaskName) = "All Projects"
             Dim projektrow As C1.Win.C1FlexGrid.Row = C1TimeSheet.AddItem(newrow)
             projektrow.IsNode = True : projektrow.Node.Level = 0
             projektrow.AllowEditing = False
@@ -199,11 +199,11 @@ Public Class TimeSheet
                 findstart = CInt(dr.Item("CurrentTrackingMode"))
                 ' Summary tasks and milestones get no row at all.
                 If dr.Item("TaskIsSummary") = "0" And dr.Item("TaskIsMilestone") = "0" Then
-                    newrow(0) = dr.Item("ProjectName")
-                    valt(0) = dr.Item("ProjectName")
+                    newrow(SheetCount.ProjectName) = dr.Item("ProjectName")
+                    valt(SheetCount.ProjectName) = dr.Item("ProjectName")
                     If dr.Item("ProjectName") <> itemText Then
                         itemText = dr.Item("ProjectName")
-                        newrow(1) = itemText : valt(1) = itemText
+                        newrow(SheetCount.TaskName) = itemText : valt(SheetCount.TaskName) = itemText
                         Dim projektrow2 As C1.Win.C1FlexGrid.Row = C1TimeSheet.AddItem(newrow)
                         projektrow2.IsNode = True : projektrow2.Node.Level = 1
                         projektrow2.AllowEditing = False
@@ -211,28 +211,28 @@ Public Class TimeSheet
                     End If
                     Dim itemnumber As Integer = Projects.FindStringExact(dr.Item("ProjectName"))
                     If itemnumber = -1 Then Projects.Items.Add(dr.Item("ProjectName"))
-                    newrow(1) = dr.Item("TaskName") : valt(1) = dr.Item("TaskName")
+                    newrow(SheetCount.TaskName) = dr.Item("TaskName") : valt(SheetCount.TaskName) = dr.Item("TaskName")
                     ' Server work values are in 1/60000 of an hour, so 90000 becomes 1.5 hours.
                     ' saveTimeSheet multiplies by 60000 on the way back.
-                    valt(5) = Math.Round(CDbl(dr.Item("RemainingWork")) / 60000, 2)
-                    newrow(5) = Math.Round(CDbl(dr.Item("RemainingWork")) / 60000, 2)
-                    valt(14) = dr.Item("CurrentTrackingMode")
-                    newrow(14) = dr.Item("CurrentTrackingMode")
+                    valt(SheetCount.Remaingwork) = Math.Round(CDbl(dr.Item("RemainingWork")) / 60000, 2)
+                    newrow(SheetCount.Remaingwork) = Math.Round(CDbl(dr.Item("RemainingWork")) / 60000, 2)
+                    valt(SheetCount.Tracking) = dr.Item("CurrentTrackingMode")
+                    newrow(SheetCount.Tracking) = dr.Item("CurrentTrackingMode")
                     Dim action As String = dr.Item("Comments")
                     Dim updt As String = dr.Item("UpdateStatus")
-                    newrow(12) = updt : valt(12) = updt
+                    newrow(SheetCount.taskupdated) = updt : valt(SheetCount.taskupdated) = updt
                     Dim longdate As String = dr.Item("Start")
                     ' Start and Finish arrive as text beginning yyyyMMdd, and only those first 8
                     ' characters are read.
                     Dim year As Integer = CInt(longdate.Substring(0, 4)), m As Integer = longdate.Substring(4, 2), d As Integer = longdate.Substring(6, 2)
                     Dim fdate As Date = New Date(year, m, d)
                     Dim summarytask As Integer = dr.Item("TaskIsSummary"), milestone As Integer = dr.Item("TaskIsMilestone")
-                    newrow(3) = fdate : valt(3) = fdate
+                    newrow(SheetCount.Start) = fdate : valt(SheetCount.Start) = fdate
                     longdate = dr.Item("Finish") : year = CInt(longdate.Substring(0, 4)) : m = longdate.Substring(4, 2) : d = longdate.Substring(6, 2)
                     fdate = New Date(year, m, d)
-                    newrow(4) = fdate : valt(4) = fdate : newrow(6) = "Hours" : valt(6) = "Overtime"
+                    newrow(SheetCount.Finish) = fdate : valt(SheetCount.Finish) = fdate : newrow(SheetCount.Type) = "Hours" : valt(SheetCount.Type) = "Overtime"
                     Dim WUID As Long = CLng(CDbl(dr.Item("WUID")))
-                    newrow(2) = WUID : valt(2) = WUID
+                    newrow(SheetCount.WUID) = WUID : valt(SheetCount.WUID) = WUID
                     For demo As Integer = 0 To My.Settings.TimeSheetDays - 1
                         Dim aktdate As Date = DateAdd(DateInterval.Day, demo, GlobalData.FindFirstDay(DateTimePicker1.Value))
                         ' Builds the filter Day='yyyyMMdd000000' and WUID=n, with month and day
@@ -247,11 +247,11 @@ Public Class TimeSheet
                                 ' day the last one wins.
                                 If CInt(dr5(D3).Item("Type")) = 1 Then
                                     Dim hour As Double = Math.Round(CDbl(dr5(D3).Item("Value")) / 60000, 2)
-                                    If hour > 0 Then newrow(demo + 15) = hour
+                                    If hour > 0 Then newrow(demo + SheetCount.Calenderstart) = hour
                                 End If
                                 If CInt(dr5(D3).Item("Type")) = 2 Then
                                     Dim hour As Double = Math.Round(CDbl(dr5(D3).Item("Value")) / 60000, 2)
-                                    If hour > 0 Then valt(demo + 15) = hour
+                                    If hour > 0 Then valt(demo + SheetCount.Calenderstart) = hour
                                 End If
                             Next
                         End If
@@ -261,7 +261,7 @@ Public Class TimeSheet
                     ' Tracking mode 2 means remaining work only. These day cells are greyed, and
                     ' C1TimeSheet_AfterEdit rejects edits to them.
                     If CInt(dr.Item("CurrentTrackingMode")) = 2 Then
-                        C1TimeSheet.GetCellRange(r.Index, 15, r.Index, 15 + (My.Settings.TimeSheetDays - 1)).StyleNew.BackColor = Color.DarkGray
+                        C1TimeSheet.GetCellRange(r.Index, SheetCount.Calenderstart, r.Index, SheetCount.Calenderstart + (My.Settings.TimeSheetDays - 1)).StyleNew.BackColor = Color.DarkGray
                     End If
                     If ovtTime.Checked Then
                         r = C1TimeSheet.AddItem(valt)
@@ -271,9 +271,9 @@ Public Class TimeSheet
                     ' r is the last row added, so with overtime on the note is attached to the
                     ' Overtime row.
                     If action.Length > 0 Then
-                        C1TimeSheet(r.Index, 13) = action
-                        Dim manager As New CellNote(CStr(C1TimeSheet(r.Index, 13)), C1TimeSheet, r.Index)
-                        Dim cellrange As CellRange = C1TimeSheet.GetCellRange(r.Index, 1)
+                        C1TimeSheet(r.Index, SheetCount.Note) = action
+                        Dim manager As New CellNote(CStr(C1TimeSheet(r.Index, SheetCount.Note)), C1TimeSheet, r.Index)
+                        Dim cellrange As CellRange = C1TimeSheet.GetCellRange(r.Index, SheetCount.TaskName)
                         cellrange.UserData = manager
 
                     End If
@@ -283,7 +283,7 @@ Public Class TimeSheet
             C1TimeSheet.Redraw = True
             Projects.SelectedIndex = 0
             C1TimeSheet.SetCellStyle(C1TimeSheet.Rows.Count - 1, C1TimeSheet.Cols.Count - 1, C1TimeSheet.Styles("Data"))
-            C1TimeSheet.AutoSizeCol(0)
+            C1TimeSheet.AutoSizeCol(SheetCount.ProjectName)
             C1TimeSheet.Tree.Show(2)
         Catch ex As Exception
             MsgBox("FetchData" + ex.Message)
@@ -320,41 +320,41 @@ Public Class TimeSheet
                 .SelectionMode = SelectionModeEnum.Cell
                 .Clear(ClearFlags.All, 0, 0)
                 ' 15 fixed columns, then one column per day, then a Total column.
-                .Cols.Count = 15 + My.Settings.TimeSheetDays + 1 : .Rows.Count = 1
-                .Cols(2).Visible = False : .Cols(14).Visible = False
-                .Cols(1).AllowEditing = False : .Cols(1).AllowMerging = True : .Cols(5).AllowEditing = True
-                .Cols(4).AllowEditing = False
-                .Cols(3).AllowEditing = False : .Cols(7).Visible = False : End With
-            C1TimeSheet(0, 0) = "Project Name" : C1TimeSheet(0, 1) = "Task Name" : C1TimeSheet(0, 2) = "WUID"
-            C1TimeSheet(0, 5) = "Remaning Work" : C1TimeSheet(0, 3) = "Start" : C1TimeSheet(0, 4) = "Finish"
-            C1TimeSheet(0, 6) = "Type" : C1TimeSheet(0, 7) = "Reserved"
+                .Cols.Count = SheetCount.Calenderstart + My.Settings.TimeSheetDays + 1 : .Rows.Count = 1
+                .Cols(SheetCount.WUID).Visible = False : .Cols(SheetCount.Tracking).Visible = False
+                .Cols(SheetCount.TaskName).AllowEditing = False : .Cols(SheetCount.TaskName).AllowMerging = True : .Cols(SheetCount.Remaingwork).AllowEditing = True
+                .Cols(SheetCount.Finish).AllowEditing = False
+                .Cols(SheetCount.Start).AllowEditing = False : .Cols(SheetCount.Reserved).Visible = False : End With
+            C1TimeSheet(0, SheetCount.ProjectName) = "Project Name" : C1TimeSheet(0, SheetCount.TaskName) = "Task Name" : C1TimeSheet(0, SheetCount.WUID) = "WUID"
+            C1TimeSheet(0, SheetCount.Remaingwork) = "Remaning Work" : C1TimeSheet(0, SheetCount.Start) = "Start" : C1TimeSheet(0, SheetCount.Finish) = "Finish"
+            C1TimeSheet(0, SheetCount.Type) = "Type" : C1TimeSheet(0, SheetCount.Reserved) = "Reserved"
             Dim w1 As Integer = 75
-            C1TimeSheet.Cols(0).Width = 300 : C1TimeSheet.Cols(1).Width = 300
-            C1TimeSheet.Cols(3).Width = 100 : C1TimeSheet.Cols(4).Width = w1
+            C1TimeSheet.Cols(SheetCount.ProjectName).Width = 300 : C1TimeSheet.Cols(SheetCount.TaskName).Width = 300
+            C1TimeSheet.Cols(SheetCount.Start).Width = 100 : C1TimeSheet.Cols(SheetCount.Finish).Width = w1
             'total hours
-            C1TimeSheet.Cols(5).Width = 100 : C1TimeSheet.Cols(5).StyleNew.TextAlign = TextAlignEnum.CenterCenter
+            C1TimeSheet.Cols(SheetCount.Remaingwork).Width = 100 : C1TimeSheet.Cols(SheetCount.Remaingwork).StyleNew.TextAlign = TextAlignEnum.CenterCenter
             'type, overtime
-            C1TimeSheet.Cols(6).Width = w1
+            C1TimeSheet.Cols(SheetCount.Type).Width = w1
             ' Hollidays lists weekday numbers, each followed by a comma. DatePart counts Sunday as
             ' 1, so "1,7," greys Sunday and Saturday. An entry without a trailing comma is not
             ' matched.
             Dim hollidays As String = My.Settings.Hollidays
             For column = 0 To My.Settings.TimeSheetDays - 1
-                C1TimeSheet.Cols(column + 15).AllowEditing = True : C1TimeSheet.Cols(column + 15).StyleNew.BackColor = Drawing.Color.FromArgb(255, 255, 128)
+                C1TimeSheet.Cols(column + SheetCount.Calenderstart).AllowEditing = True : C1TimeSheet.Cols(column + SheetCount.Calenderstart).StyleNew.BackColor = Drawing.Color.FromArgb(255, 255, 128)
                 Dim aktdate As Date = DateAdd(DateInterval.Day, column, firstDate)
                 Dim dayofweek As Long = DatePart(DateInterval.Weekday, aktdate) ' 2 monday
                 If hollidays.IndexOf(CStr(dayofweek) & ",") > -1 Then
-                    C1TimeSheet.Cols(column + 15).Style.BackColor = Drawing.Color.FromArgb(224, 224, 224)
+                    C1TimeSheet.Cols(column + SheetCount.Calenderstart).Style.BackColor = Drawing.Color.FromArgb(224, 224, 224)
                 End If
-                C1TimeSheet.Cols(column + 15).Width = 55 : C1TimeSheet.Cols(column + 15).StyleNew.TextAlign = TextAlignEnum.CenterCenter
-                C1TimeSheet(0, column + 15) = GlobalData.getDay(dayofweek) & "-" & DatePart(DateInterval.Day, aktdate)
+                C1TimeSheet.Cols(column + SheetCount.Calenderstart).Width = 55 : C1TimeSheet.Cols(column + SheetCount.Calenderstart).StyleNew.TextAlign = TextAlignEnum.CenterCenter
+                C1TimeSheet(0, column + SheetCount.Calenderstart) = GlobalData.getDay(dayofweek) & "-" & DatePart(DateInterval.Day, aktdate)
             Next
-            C1TimeSheet(0, 8) = "Changed" : C1TimeSheet(0, 9) = "REM" : C1TimeSheet(0, 10) = "Sum" : C1TimeSheet(0, 11) = "Milestone"
-            C1TimeSheet(0, 12) = "Update" : C1TimeSheet(0, 13) = "Note"
-            C1TimeSheet(0, 15 + My.Settings.TimeSheetDays) = "Total"
-            C1TimeSheet.Cols(15 + My.Settings.TimeSheetDays).StyleNew.TextAlign = TextAlignEnum.CenterCenter
-            C1TimeSheet.Cols(11).Visible = False : C1TimeSheet.Cols(8).Visible = False : C1TimeSheet.Cols(9).Visible = False
-            C1TimeSheet.Cols(10).Visible = False : C1TimeSheet.Cols(12).Visible = False : C1TimeSheet.Cols(13).Visible = False
+            C1TimeSheet(0, SheetCount.Hourschaned) = "Changed" : C1TimeSheet(0, SheetCount.Remainingchaned) = "REM" : C1TimeSheet(0, SheetCount.Summary) = "Sum" : C1TimeSheet(0, SheetCount.Milestone) = "Milestone"
+            C1TimeSheet(0, SheetCount.taskupdated) = "Update" : C1TimeSheet(0, SheetCount.Note) = "Note"
+            C1TimeSheet(0, SheetCount.Calenderstart + My.Settings.TimeSheetDays) = "Total"
+            C1TimeSheet.Cols(SheetCount.Calenderstart + My.Settings.TimeSheetDays).StyleNew.TextAlign = TextAlignEnum.CenterCenter
+            C1TimeSheet.Cols(SheetCount.Milestone).Visible = False : C1TimeSheet.Cols(SheetCount.Hourschaned).Visible = False : C1TimeSheet.Cols(SheetCount.Remainingchaned).Visible = False
+            C1TimeSheet.Cols(SheetCount.Summary).Visible = False : C1TimeSheet.Cols(SheetCount.taskupdated).Visible = False : C1TimeSheet.Cols(SheetCount.Note).Visible = False
 
             C1TimeSheet.DrawMode = DrawModeEnum.OwnerDraw
             Dim st As C1.Win.C1FlexGrid.CellStyle = C1TimeSheet.Styles.Add("Remaining")
@@ -390,31 +390,31 @@ Public Class TimeSheet
            "<Assignments>"
 
             request += "<Assignment>"
-            request += "<WUID>" & C1TimeSheet(wrow, 2) & "</WUID>"
-            If CStr(C1TimeSheet(wrow, 13)).Length > 0 Then request += "<Comments><![CDATA[" & C1TimeSheet(wrow, 13) & "]]></Comments>"
+            request += "<WUID>" & C1TimeSheet(wrow, SheetCount.WUID) & "</WUID>"
+            If CStr(C1TimeSheet(wrow, SheetCount.Note)).Length > 0 Then request += "<Comments><![CDATA[" & C1TimeSheet(wrow, SheetCount.Note) & "]]></Comments>"
             Dim thehour As Integer = 0
             If remaing Then
                 ' Hours times 60000 are stored in an Integer. 7.5 hours gives 450000, and 24 hours
                 ' gives 1440000.
-                thehour = CDbl(C1TimeSheet(wrow, 5)) * 60000
+                thehour = CDbl(C1TimeSheet(wrow, SheetCount.Remaingwork)) * 60000
                 request = request & "<RemainingWork>" & thehour & "</RemainingWork>"
             Else
                 Dim assignmentType As String = "1"
                 ' Rows whose column 6 is not "Hours" are overtime rows and are sent as type 2.
                 ' With overtime off, every row is a Hours row and is sent as type 1.
-                If Not C1TimeSheet(wrow, 6).ToString.Equals(("Hours")) Then assignmentType = "2"
+                If Not C1TimeSheet(wrow, SheetCount.Type).ToString.Equals(("Hours")) Then assignmentType = "2"
 
                 request += "<TimephasedDataSegments>"
                 Dim firstDate As Date = GlobalData.FindFirstDay(shownDate)
                 For [cdate] As Integer = 0 To My.Settings.TimeSheetDays - 1
                     ' Empty day cells are skipped, so a cleared cell sends nothing for that day.
-                    If Not CStr(C1TimeSheet(wrow, 15 + [cdate])) = "" Then
+                    If Not CStr(C1TimeSheet(wrow, SheetCount.Calenderstart + [cdate])) = "" Then
                         request += "<TimephasedData>" & _
                         "<Type>" & assignmentType & "</Type>" & _
-                        "<WUID>" & C1TimeSheet(wrow, 2) & "</WUID>"
+                        "<WUID>" & C1TimeSheet(wrow, SheetCount.WUID) & "</WUID>"
                         Dim aktdate As Date = DateAdd(DateInterval.Day, [cdate], firstDate)
                         request = request & "<Day>" & GlobalData.getMSPDay(aktdate) & "000000</Day>"
-                        thehour = CDbl(C1TimeSheet(wrow, 15 + [cdate])) * 60000
+                        thehour = CDbl(C1TimeSheet(wrow, SheetCount.Calenderstart + [cdate])) * 60000
                         request = request & "<Value>" & thehour & "</Value>"
                         request += "</TimephasedData>"
                     End If
@@ -483,8 +483,8 @@ Public Class TimeSheet
         saveNow = True
         Try
             For r As Integer = 1 To C1TimeSheet.Rows.Count - 1
-                If C1TimeSheet.Item(r, 9) = "X" AndAlso saveTimeSheet(r, True) Then C1TimeSheet.Item(r, 9) = ""
-                If C1TimeSheet.Item(r, 8) = "X" AndAlso saveTimeSheet(r) Then C1TimeSheet.Item(r, 8) = ""
+                If C1TimeSheet.Item(r, SheetCount.Remainingchaned) = "X" AndAlso saveTimeSheet(r, True) Then C1TimeSheet.Item(r, SheetCount.Remainingchaned) = ""
+                If C1TimeSheet.Item(r, SheetCount.Hourschaned) = "X" AndAlso saveTimeSheet(r) Then C1TimeSheet.Item(r, SheetCount.Hourschaned) = ""
             Next
             saveNow = Not isChanged()
         Catch ex As Exception
@@ -535,7 +535,7 @@ Public Class TimeSheet
         My.Settings.sheetovertime = ovtTime.Checked
         My.Settings.Save()
         reloadSheet(autoread.Checked)
-        C1TimeSheet.Cols(6).Visible = ovtTime.Checked
+        C1TimeSheet.Cols(SheetCount.Type).Visible = ovtTime.Checked
     End Sub
 
     ''' <summary>
@@ -545,7 +545,7 @@ Public Class TimeSheet
         isChanged = False
         Try
             For r As Integer = 1 To C1TimeSheet.Rows.Count - 1
-                If C1TimeSheet(r, 8) = "X" Or C1TimeSheet(r, 9) = "X" Then isChanged = True : Exit For
+                If C1TimeSheet(r, SheetCount.Hourschaned) = "X" Or C1TimeSheet(r, SheetCount.Remainingchaned) = "X" Then isChanged = True : Exit For
             Next
         Catch ex As Exception
 
@@ -556,7 +556,7 @@ Public Class TimeSheet
     Private Sub C1TimeSheet_AfterEdit(ByVal sender As Object, ByVal e As RowColEventArgs) Handles C1TimeSheet.AfterEdit
         Try
             ' The upper bound also includes the Total column at 15 + TimeSheetDays.
-            If e.Col >= 15 And e.Col <= 15 + My.Settings.TimeSheetDays And C1TimeSheet(e.Row, 14) = "2" Then
+            If e.Col >= SheetCount.Calenderstart And e.Col <= SheetCount.Calenderstart + My.Settings.TimeSheetDays And C1TimeSheet(e.Row, SheetCount.Tracking) = "2" Then
                 MsgBox("The tracking method for this project is sat for for Remaining Work Only, I.E. You can only change the remaining hours not the timephased hours." & vbCrLf & _
                        "Ask your administrator/Projectleader to change the tracking method to hours in Menu (Admin->Customize Project Web Access "" Second or Third line"") in the Project web access" & vbCrLf & _
                        " (The existing project tracking method can not be changed when once it has been assigned to a tracking method.)", MsgBoxStyle.Exclamation, "Changing remaining is just allowed")
@@ -569,8 +569,8 @@ Public Class TimeSheet
             End If
 
             ' A remaining work edit sets only the column 9 flag.
-            If e.Col = 5 Then
-                C1TimeSheet.Item(e.Row, 9) = "X"
+            If e.Col = SheetCount.Remaingwork Then
+                C1TimeSheet.Item(e.Row, SheetCount.Remainingchaned) = "X"
             Else
                 Dim hour As Double = CDbl(C1TimeSheet.Item(e.Row, e.Col))
                 ' The 24-hour limit covers regular plus overtime for the same day. A Hours row is
@@ -578,7 +578,7 @@ Public Class TimeSheet
                 ' example, 16 + 9 = 25 is rejected. With overtime off, only the edited cell is
                 ' checked.
                 If ovtTime.Checked Then
-                    If C1TimeSheet.Item(e.Row, 6).ToString.Equals("Hours") Then
+                    If C1TimeSheet.Item(e.Row, SheetCount.Type).ToString.Equals("Hours") Then
                         hour = C1TimeSheet.Item(e.Row, e.Col) + CDbl(IIf(CStr(C1TimeSheet.Item(e.Row + 1, e.Col)) = "", 0, C1TimeSheet.Item(e.Row + 1, e.Col)))
                     Else
                         hour = C1TimeSheet.Item(e.Row, e.Col) + CDbl(IIf(CStr(C1TimeSheet.Item(e.Row - 1, e.Col)) = "", 0, C1TimeSheet.Item(e.Row - 1, e.Col)))
@@ -590,7 +590,7 @@ Public Class TimeSheet
                     MsgBox("Hours can not exeed 24 hours")
                     Exit Sub
                 End If
-                C1TimeSheet.Item(e.Row, 8) = "X"
+                C1TimeSheet.Item(e.Row, SheetCount.Hourschaned) = "X"
             End If
             SetTotals()
 
@@ -611,8 +611,8 @@ Public Class TimeSheet
             For count As Integer = 2 To C1TimeSheet.Rows.Count - 1
                 Dim projectName As String = IIf(Projects.SelectedIndex = 0, "", Projects.SelectedItem)
                 Dim findThis As String = searchtxt.Text
-                Dim p As String = C1TimeSheet.Item(count, 0)
-                Dim t As String = C1TimeSheet.Item(count, 1)
+                Dim p As String = C1TimeSheet.Item(count, SheetCount.ProjectName)
+                Dim t As String = C1TimeSheet.Item(count, SheetCount.TaskName)
                 If project Then
                     C1TimeSheet.Rows(count).Visible = False
                     If projectName.ToLower.Equals(p.ToLower) Then C1TimeSheet.Rows(count).Visible = True
@@ -676,9 +676,9 @@ Public Class TimeSheet
                     st = C1TimeSheet.Styles("Head")
                 ElseIf C1TimeSheet.Rows(.Row).Node.Level = 2 Then
                     Select Case .Col
-                        Case 5 : st = C1TimeSheet.Styles("Remaining")
-                        Case 1 : st = C1TimeSheet.Styles("Task")
-                        Case (15 + My.Settings.TimeSheetDays) : st = C1TimeSheet.Styles("Total")
+                        Case SheetCount.Remaingwork : st = C1TimeSheet.Styles("Remaining")
+                        Case SheetCount.TaskName : st = C1TimeSheet.Styles("Task")
+                        Case (SheetCount.Calenderstart + My.Settings.TimeSheetDays) : st = C1TimeSheet.Styles("Total")
                     End Select
                 Else
                     If .Row <> 1 Then st = C1TimeSheet.Styles("Project")
