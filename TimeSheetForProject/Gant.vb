@@ -16,12 +16,12 @@ Public Class Gant
     ''' True means the next page printed is the first page of a pair: grid plus the current time
     ''' span.
     ''' </summary>
-    Private firstInx As Boolean
+    Private firstPage As Boolean
     ''' <summary>
     ''' The span shown on the first printed page, kept so the second page can print the next span
     ''' and then put the view back.
     ''' </summary>
-    Private startprint, stop_Renamed As Date
+    Private startprint, stopprint As Date
     ''' <summary>
     ''' The designer sets showfinished, selectall and CheckBox3 to checked in InitializeComponent,
     ''' which raises their handlers before any data exists. They check this flag and return.
@@ -102,7 +102,7 @@ Public Class Gant
     ''' the default Date when no row matches.
     ''' </summary>
     Private Function getDate(ByVal ProjectID As Integer, ByVal Sort As String) As Date
-        Dim rdr As Date
+        Dim found As Date
         Try
             Dim desc As String = ""
             If Sort.ToLower.Equals("finish") Then desc = " Desc"
@@ -131,13 +131,13 @@ Public Class Gant
 
                 ' The first eight characters are read as year, month and day, e.g. "20240315" is
                 ' 15 March 2024.
-                rdr = New DateTime(dateStr.Substring(0, 4), dateStr.Substring(4, 2), dateStr.Substring(6, 2))
+                found = New DateTime(dateStr.Substring(0, 4), dateStr.Substring(4, 2), dateStr.Substring(6, 2))
             End If
 
 
         Catch ex As Exception
         End Try
-        Return rdr
+        Return found
     End Function
     ''' <summary>
     ''' Rebuilds the tree from the current filters. Each project gets a root row with a summary bar,
@@ -181,7 +181,7 @@ Public Class Gant
                 Dim Start As Date = New DateTime(Datestrt.Substring(0, 4), Datestrt.Substring(4, 2), Datestrt.Substring(6, 2))
                 Datestrt = CStr(mrow.Item("Finish"))
                 Dim Finish As Date = New DateTime(Datestrt.Substring(0, 4), Datestrt.Substring(4, 2), Datestrt.Substring(6, 2))
-                Dim dbles As Double = 0
+                Dim days As Double = 0
                 ' In VB a Dim without an initializer inside a loop keeps its value from the
                 ' previous pass. Later tasks of the same project are therefore added under the
                 ' header node created for its first row.
@@ -206,7 +206,7 @@ Public Class Gant
                     ' Summary bar length is the number of days from the project's earliest
                     ' filtered start to its latest filtered finish. Hiding finished tasks can
                     ' shorten it.
-                    dbles = DateDiff(DateInterval.Day, getDate(CInt(mrow.Item("ProjectID")), "Start"), getDate(CInt(mrow.Item("ProjectID")), "Finish"), FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
+                    days = DateDiff(DateInterval.Day, getDate(CInt(mrow.Item("ProjectID")), "Start"), getDate(CInt(mrow.Item("ProjectID")), "Finish"), FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
 
                     titem.TimeItemLayout = gantt1.TimeItemLayouts.GetFromName("project")
                     titem.TimeItemLayout.TimeItemStyle = TimeItemStyle.BarAndTriangles
@@ -215,7 +215,7 @@ Public Class Gant
                     titem.TimeItemLayout.AllowMove = False
                     titem.TimeItemLayout.AllowResizeEast = False
                     titem.TimeItemLayout.AllowResizeWest = False
-                    titem.Stop = titem.Start.AddDays(dbles)
+                    titem.Stop = titem.Start.AddDays(days)
                 End If
                 Dim mchildnode As GridNode
                 mchildnode = node.SubNodes.AddNode
@@ -240,7 +240,7 @@ Public Class Gant
                 Item2.TimeItemLayout = gantt1.TimeItemLayouts.GetFromName("Percent")
                 ' Whole days only; the week arguments do not affect a day count. A task starting
                 ' and finishing on the same day gets a zero-length bar.
-                dbles = DateDiff(DateInterval.Day, Start, Finish, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
+                days = DateDiff(DateInterval.Day, Start, Finish, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
 
                 item1.TimeItemLayout.AllowChangeRow = False
                 item1.TimeItemLayout.AllowMove = False
@@ -265,13 +265,13 @@ Public Class Gant
                     gantt1.DateScaler.StartTime = CDate(Start)
                 End If
                 item1.Start = Start
-                item1.Stop = item1.Start.AddDays(dbles)
+                item1.Stop = item1.Start.AddDays(days)
                 ' VB's / is floating division, so 50% of a 4-day task gives 2 days and the percent
                 ' bar ends 2 days after the start.
-                dbles *= percentcom / 100
+                days *= percentcom / 100
 
                 Item2.Start = item1.Start
-                Item2.Stop = item1.Start.AddDays(dbles)
+                Item2.Stop = item1.Start.AddDays(days)
                 Dim tit As TimeItemText = New TimeItemText
                 tit.Text = percentcom & "%"
 
@@ -312,7 +312,7 @@ Public Class Gant
                 Dim Start As Date = New DateTime(Datestrt.Substring(0, 4), Datestrt.Substring(4, 2), Datestrt.Substring(6, 2))
                 Datestrt = CStr(mrow.Item("Finish"))
                 Dim Finish As Date = New DateTime(Datestrt.Substring(0, 4), Datestrt.Substring(4, 2), Datestrt.Substring(6, 2))
-                Dim dbles As Double = 0
+                Dim days As Double = 0
                 Dim node As GridNode
                 If SelectedProject <> CStr(mrow.Item("ProjectName")) Then
                     node = gantt1.Grid.GridStructure.RootNodes.AddNode()
@@ -325,11 +325,11 @@ Public Class Gant
                     Dim titem As TimeItem = row1.Layers(0).AddNewTimeItem()
                     titem.Start = Start
 
-                    dbles = DateDiff(DateInterval.Day, getDate(CInt(mrow.Item("ProjectID")), "Start"), getDate(CInt(mrow.Item("ProjectID")), "Finish"), FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
+                    days = DateDiff(DateInterval.Day, getDate(CInt(mrow.Item("ProjectID")), "Start"), getDate(CInt(mrow.Item("ProjectID")), "Finish"), FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
 
                     titem.TimeItemLayout.TimeItemStyle = TimeItemStyle.BarAndTriangles
                     titem.TimeItemLayout.Color = Color.Gray
-                    titem.Stop = titem.Start.AddDays(dbles)
+                    titem.Stop = titem.Start.AddDays(days)
                 End If
                 Dim mchildnode As GridNode
                 mchildnode = node.SubNodes.AddNode
@@ -353,7 +353,7 @@ Public Class Gant
                 Item2.TimeItemLayout.TopInset = 35
                 Item2.TimeItemLayout.BottomInset = 35
                 Item2.TimeItemLayout.Color = Color.Black
-                dbles = DateDiff(DateInterval.Day, Start, Finish, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
+                days = DateDiff(DateInterval.Day, Start, Finish, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
 
                 item1.TimeItemLayout.AllowChangeRow = False
                 item1.TimeItemLayout.AllowMove = False
@@ -378,11 +378,11 @@ Public Class Gant
                     gantt1.DateScaler.StartTime = CDate(Start)
                 End If
                 item1.Start = Start
-                item1.Stop = item1.Start.AddDays(dbles)
-                dbles *= percentcom / 100
+                item1.Stop = item1.Start.AddDays(days)
+                days *= percentcom / 100
 
                 Item2.Start = item1.Start
-                Item2.Stop = item1.Start.AddDays(dbles)
+                Item2.Stop = item1.Start.AddDays(days)
                 Dim tit As TimeItemText = New TimeItemText
                 tit.Text = percentcom & "%"
 
@@ -412,31 +412,31 @@ Public Class Gant
 
         ' Pages alternate. The first prints the grid with the current span, and the second prints
         ' the time area for the following span of equal length.
-        If firstInx Then
+        If firstPage Then
 
             gantt1.PrintPage(ev.Graphics, printrect, _
                     gantt1.GridWidth, 50, False, HasMorePages, True)
 
 
             startprint = gantt1.DateScaler.StartTime
-            stop_Renamed = gantt1.DateScaler.StopTime
+            stopprint = gantt1.DateScaler.StopTime
             ev.HasMorePages = HasMorePages
 
-            firstInx = False
+            firstPage = False
         Else
 
             ' Moves the view to the next span, e.g. 1–31 March becomes 31 March–30 April. The next
             ' line restores it after printing.
-            gantt1.DateScaler.TimeSpanSet(stop_Renamed, stop_Renamed.Add( _
-                stop_Renamed.Subtract(startprint)))
+            gantt1.DateScaler.TimeSpanSet(stopprint, stopprint.Add( _
+                stopprint.Subtract(startprint)))
 
             gantt1.PrintPage(ev.Graphics, printrect, _
                     1, gantt1.GridWidth, True, HasMorePages, False)
 
-            gantt1.DateScaler.TimeSpanSet(startprint, stop_Renamed)
+            gantt1.DateScaler.TimeSpanSet(startprint, stopprint)
             ev.HasMorePages = HasMorePages
             ' Resets so any further page starts again from the restored span.
-            firstInx = True
+            firstPage = True
         End If
 
     End Sub
@@ -494,7 +494,7 @@ Public Class Gant
             AddHandler pd.EndPrint, AddressOf Me.pd_EndPrint
 
             ' Preview must start with the grid page.
-            firstInx = True
+            firstPage = True
 
             PrintPreviewDialog2.Document = pd
             PrintPreviewDialog2.ShowDialog(Me)

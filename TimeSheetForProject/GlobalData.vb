@@ -78,7 +78,7 @@ Module GlobalData
     ''' <summary>
     ''' Load the assignments of the project user from PDS
     ''' </summary>
-    Friend Function LoadAssignmentFromPds(ByVal DateTimePicker1 As Date, ByVal days As Integer, Optional ByVal Newdate As Boolean = True, Optional ByVal TP As Boolean = True) As DataSet
+    Friend Function LoadAssignmentFromPds(ByVal pickedDate As Date, ByVal days As Integer, Optional ByVal Newdate As Boolean = True, Optional ByVal TP As Boolean = True) As DataSet
         Dim StartDate As Date
         Dim FinishDate As Date
         Dim MethodDetail As String
@@ -86,8 +86,8 @@ Module GlobalData
         Try
 
 
-            StartDate = FindFirstDay(DateTimePicker1)
-            If Newdate = True Then StartDate = DateTimePicker1
+            StartDate = FindFirstDay(pickedDate)
+            If Newdate = True Then StartDate = pickedDate
 
             FinishDate = DateAdd(DateInterval.Day, days, StartDate)
 
@@ -148,11 +148,11 @@ Module GlobalData
         Dim LogonStatus As String = ""
 
         Try
-            Dim rut As XmlNode = XMLDoc.DocumentElement
-            If rut.LastChild.Name.Equals("Cookie") Then
-                LogonStatus = rut.LastChild.InnerText
+            Dim root As XmlNode = XMLDoc.DocumentElement
+            If root.LastChild.Name.Equals("Cookie") Then
+                LogonStatus = root.LastChild.InnerText
             Else
-                LogonStatus = rut.FirstChild.InnerText
+                LogonStatus = root.FirstChild.InnerText
 
 
             End If
@@ -166,7 +166,7 @@ Module GlobalData
     Private Function LogonToProjectServer() As Integer
         'Determind how to logon to the project server
         Dim cookieContainer As System.Net.CookieContainer
-        Dim httpS_Request2 As System.Net.HttpWebRequest
+        Dim logonRequest As System.Net.HttpWebRequest
         Dim LogonStatus As String
         Dim theResponse As System.Net.HttpWebResponse
         Dim xmlDOC As XmlDocument
@@ -177,14 +177,14 @@ Module GlobalData
             LogonURL = My.Settings.ProjectURL + "/LgnPsAu.asp" & "?un=" & My.Settings.ProjectUserName & "&pwd=" & My.Settings.ProjectPassword
         End If
 
-        httpS_Request2 = HttpWebRequest.Create(LogonURL)
+        logonRequest = HttpWebRequest.Create(LogonURL)
         cookieContainer = New System.Net.CookieContainer
-        httpS_Request2.CookieContainer = cookieContainer
-        httpS_Request2.Credentials = CredentialCache.DefaultCredentials
+        logonRequest.CookieContainer = cookieContainer
+        logonRequest.Credentials = CredentialCache.DefaultCredentials
         System.Net.ServicePointManager.CertificatePolicy = New MyCertificateValidation() 'Overriding Trust!!
         Try
 
-            theResponse = DirectCast(httpS_Request2.GetResponse(), System.Net.HttpWebResponse)
+            theResponse = DirectCast(logonRequest.GetResponse(), System.Net.HttpWebResponse)
             xmlDOC = New System.Xml.XmlDocument
             Try
                 xmlDOC.Load(theResponse.GetResponseStream)

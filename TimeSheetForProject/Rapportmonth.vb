@@ -29,7 +29,7 @@ Public Class Rapportmonth
         Try
             Dim querystring As String
             Dim rows() As DataRow
-            Dim summarytask As Integer
+            Dim mode As Integer
             Dim taskname As String
             Dim currentrow As DataRow
             Dim taskid As Integer
@@ -47,10 +47,10 @@ Public Class Rapportmonth
             myHours = New Hours
             Dim rowid As Integer = 0
             For Each currentrow In rows
-                summarytask = currentrow("CurrentTrackingMode")
+                mode = currentrow("CurrentTrackingMode")
                 ' Only rows with tracking mode 1 that are neither summary tasks nor milestones
                 ' become report rows.
-                If summarytask = 1 And currentrow("TaskIsSummary") = "0" And currentrow("TaskIsMilestone") = "0" Then
+                If mode = 1 And currentrow("TaskIsSummary") = "0" And currentrow("TaskIsMilestone") = "0" Then
                     rowid = rowid + 1
                     Dim hourRowAct As Hours.PWAHoursRow = myHours.PWAHours.NewPWAHoursRow
                     hourRowAct.ID = rowid
@@ -70,24 +70,24 @@ Public Class Rapportmonth
                     Dim WUID As Long = CDbl(currentrow("WUID"))
                     Dim Total As Double = 0
                     Dim query As String = "WUID=" & WUID
-                    Dim tempo() As DataRow = dataHours.Select(query)
-                    For i As Integer = 0 To tempo.Length - 1
-                        Dim day As String = tempo(i)("Day")
+                    Dim rowsForHours() As DataRow = dataHours.Select(query)
+                    For i As Integer = 0 To rowsForHours.Length - 1
+                        Dim day As String = rowsForHours(i)("Day")
                         day = day.Substring(0, 8)
                         ' The first 8 characters of Day are read as yyyyMMdd.
                         Dim myDay As New Date(CType(day.Substring(0, 4), Integer), CDbl(day.Substring(4, 2)), CDbl(day.Substring(6, 2)))
                         ' DateDiff by day ignores time of day, so both range ends are inclusive.
-                        If CType((tempo(i)("Type")), Integer) = 1 And DateDiff(DateInterval.Day, DateTimePickerStart.Value, myDay) >= 0 And DateDiff(DateInterval.Day, DateTimePickerFinish.Value, myDay) <= 0 Then
+                        If CType((rowsForHours(i)("Type")), Integer) = 1 And DateDiff(DateInterval.Day, DateTimePickerStart.Value, myDay) >= 0 And DateDiff(DateInterval.Day, DateTimePickerFinish.Value, myDay) <= 0 Then
                             ' Values are divided by 60000, e.g. 480000 gives 8 hours.
-                            Dim hoursAct As Double = CType(tempo(i)("Value"), Double) / 60000
+                            Dim hoursAct As Double = CType(rowsForHours(i)("Value"), Double) / 60000
                             If hoursAct > 0 Then
                                 Total = Total + hoursAct
                                 hourRowAct.ActualHours += hoursAct
                             End If
                         End If
                         ' Overtime (type 2) counts only when the sheetovertime setting is on.
-                        If CType((tempo(i)("Type")), Integer) = 2 And My.Settings.sheetovertime And DateDiff(DateInterval.Day, DateTimePickerStart.Value, myDay) >= 0 And DateDiff(DateInterval.Day, DateTimePickerFinish.Value, myDay) <= 0 Then
-                            Dim hoursAct As Double = CType(tempo(i)("Value"), Double) / 60000
+                        If CType((rowsForHours(i)("Type")), Integer) = 2 And My.Settings.sheetovertime And DateDiff(DateInterval.Day, DateTimePickerStart.Value, myDay) >= 0 And DateDiff(DateInterval.Day, DateTimePickerFinish.Value, myDay) <= 0 Then
+                            Dim hoursAct As Double = CType(rowsForHours(i)("Value"), Double) / 60000
                             If hoursAct > 0 Then
                                 Total = Total + hoursAct
                                 hourRowAct.OvtActualHours += hoursAct

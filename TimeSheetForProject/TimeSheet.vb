@@ -180,30 +180,30 @@ Public Class TimeSheet
             Dim findstart As Integer
             ' The new-project test compares only with the previous task, so rows must stay sorted
             ' by ProjectName or one project would get several header rows.
-            Dim dr2() As DataRow = data.Select("", "ProjectName")
+            Dim sorted() As DataRow = data.Select("", "ProjectName")
             Projects.Items.Clear()
             Projects.Items.Add("Select...")
             Dim itemText As String = ""
             C1TimeSheet.Redraw = False
             ' VB array bounds are inclusive, so these arrays hold Cols.Count + 1 items.
-            Dim newrow(C1TimeSheet.Cols.Count) As Object, valt(C1TimeSheet.Cols.Count) As Object
+            Dim newrow(C1TimeSheet.Cols.Count) As Object, ovtrow(C1TimeSheet.Cols.Count) As Object
             newrow(SheetCount.TaskName) = "All Projects"
             Dim projektrow As C1.Win.C1FlexGrid.Row = C1TimeSheet.AddItem(newrow)
             projektrow.IsNode = True : projektrow.Node.Level = 0
             projektrow.AllowEditing = False
-            For Each dr As DataRow In dr2
+            For Each dr As DataRow In sorted
                 Dim itemCount As Integer
                 For itemCount = 0 To C1TimeSheet.Cols.Count - 1
-                    newrow(itemCount) = "" : valt(itemCount) = ""
+                    newrow(itemCount) = "" : ovtrow(itemCount) = ""
                 Next
                 findstart = CInt(dr.Item("CurrentTrackingMode"))
                 ' Summary tasks and milestones get no row at all.
                 If dr.Item("TaskIsSummary") = "0" And dr.Item("TaskIsMilestone") = "0" Then
                     newrow(SheetCount.ProjectName) = dr.Item("ProjectName")
-                    valt(SheetCount.ProjectName) = dr.Item("ProjectName")
+                    ovtrow(SheetCount.ProjectName) = dr.Item("ProjectName")
                     If dr.Item("ProjectName") <> itemText Then
                         itemText = dr.Item("ProjectName")
-                        newrow(SheetCount.TaskName) = itemText : valt(SheetCount.TaskName) = itemText
+                        newrow(SheetCount.TaskName) = itemText : ovtrow(SheetCount.TaskName) = itemText
                         Dim projektrow2 As C1.Win.C1FlexGrid.Row = C1TimeSheet.AddItem(newrow)
                         projektrow2.IsNode = True : projektrow2.Node.Level = 1
                         projektrow2.AllowEditing = False
@@ -211,47 +211,47 @@ Public Class TimeSheet
                     End If
                     Dim itemnumber As Integer = Projects.FindStringExact(dr.Item("ProjectName"))
                     If itemnumber = -1 Then Projects.Items.Add(dr.Item("ProjectName"))
-                    newrow(SheetCount.TaskName) = dr.Item("TaskName") : valt(SheetCount.TaskName) = dr.Item("TaskName")
+                    newrow(SheetCount.TaskName) = dr.Item("TaskName") : ovtrow(SheetCount.TaskName) = dr.Item("TaskName")
                     ' Server work values are in 1/60000 of an hour, so 90000 becomes 1.5 hours.
                     ' saveTimeSheet multiplies by 60000 on the way back.
-                    valt(SheetCount.Remaingwork) = Math.Round(CDbl(dr.Item("RemainingWork")) / 60000, 2)
+                    ovtrow(SheetCount.Remaingwork) = Math.Round(CDbl(dr.Item("RemainingWork")) / 60000, 2)
                     newrow(SheetCount.Remaingwork) = Math.Round(CDbl(dr.Item("RemainingWork")) / 60000, 2)
-                    valt(SheetCount.Tracking) = dr.Item("CurrentTrackingMode")
+                    ovtrow(SheetCount.Tracking) = dr.Item("CurrentTrackingMode")
                     newrow(SheetCount.Tracking) = dr.Item("CurrentTrackingMode")
-                    Dim action As String = dr.Item("Comments")
+                    Dim comments As String = dr.Item("Comments")
                     Dim updt As String = dr.Item("UpdateStatus")
-                    newrow(SheetCount.taskupdated) = updt : valt(SheetCount.taskupdated) = updt
+                    newrow(SheetCount.taskupdated) = updt : ovtrow(SheetCount.taskupdated) = updt
                     Dim longdate As String = dr.Item("Start")
                     ' Start and Finish arrive as text beginning yyyyMMdd, and only those first 8
                     ' characters are read.
                     Dim year As Integer = CInt(longdate.Substring(0, 4)), m As Integer = longdate.Substring(4, 2), d As Integer = longdate.Substring(6, 2)
                     Dim fdate As Date = New Date(year, m, d)
                     Dim summarytask As Integer = dr.Item("TaskIsSummary"), milestone As Integer = dr.Item("TaskIsMilestone")
-                    newrow(SheetCount.Start) = fdate : valt(SheetCount.Start) = fdate
+                    newrow(SheetCount.Start) = fdate : ovtrow(SheetCount.Start) = fdate
                     longdate = dr.Item("Finish") : year = CInt(longdate.Substring(0, 4)) : m = longdate.Substring(4, 2) : d = longdate.Substring(6, 2)
                     fdate = New Date(year, m, d)
-                    newrow(SheetCount.Finish) = fdate : valt(SheetCount.Finish) = fdate : newrow(SheetCount.Type) = "Hours" : valt(SheetCount.Type) = "Overtime"
+                    newrow(SheetCount.Finish) = fdate : ovtrow(SheetCount.Finish) = fdate : newrow(SheetCount.Type) = "Hours" : ovtrow(SheetCount.Type) = "Overtime"
                     Dim WUID As Long = CLng(CDbl(dr.Item("WUID")))
-                    newrow(SheetCount.WUID) = WUID : valt(SheetCount.WUID) = WUID
-                    For demo As Integer = 0 To My.Settings.TimeSheetDays - 1
-                        Dim aktdate As Date = DateAdd(DateInterval.Day, demo, GlobalData.FindFirstDay(DateTimePicker1.Value))
+                    newrow(SheetCount.WUID) = WUID : ovtrow(SheetCount.WUID) = WUID
+                    For day As Integer = 0 To My.Settings.TimeSheetDays - 1
+                        Dim aktdate As Date = DateAdd(DateInterval.Day, day, GlobalData.FindFirstDay(DateTimePicker1.Value))
                         ' Builds the filter Day='yyyyMMdd000000' and WUID=n, with month and day
                         ' padded to two digits, so month 3 becomes "03".
                         Dim findString As String = "Day='" & aktdate.Year & IIf(aktdate.Month > 9, CStr(aktdate.Month), "0" & aktdate.Month) & IIf(aktdate.Day > 9, CStr(aktdate.Day), "0" & aktdate.Day) & "000000' and WUID=" & WUID
-                        Dim dr5() As DataRow = dataHours.Select(findString)
-                        If dr5.Length > 0 Then
-                            For D3 As Integer = 0 To dr5.Length - 1
-                                Dim approvalstatus As String = dr5(D3).Item("ApprovalStatus")
+                        Dim dayRows() As DataRow = dataHours.Select(findString)
+                        If dayRows.Length > 0 Then
+                            For i As Integer = 0 To dayRows.Length - 1
+                                Dim approvalstatus As String = dayRows(i).Item("ApprovalStatus")
                                 ' Type 1 values fill the Hours row and type 2 the Overtime row. A
                                 ' zero value leaves the cell empty, and if several rows match one
                                 ' day the last one wins.
-                                If CInt(dr5(D3).Item("Type")) = 1 Then
-                                    Dim hour As Double = Math.Round(CDbl(dr5(D3).Item("Value")) / 60000, 2)
-                                    If hour > 0 Then newrow(demo + SheetCount.Calenderstart) = hour
+                                If CInt(dayRows(i).Item("Type")) = 1 Then
+                                    Dim hour As Double = Math.Round(CDbl(dayRows(i).Item("Value")) / 60000, 2)
+                                    If hour > 0 Then newrow(day + SheetCount.Calenderstart) = hour
                                 End If
-                                If CInt(dr5(D3).Item("Type")) = 2 Then
-                                    Dim hour As Double = Math.Round(CDbl(dr5(D3).Item("Value")) / 60000, 2)
-                                    If hour > 0 Then valt(demo + SheetCount.Calenderstart) = hour
+                                If CInt(dayRows(i).Item("Type")) = 2 Then
+                                    Dim hour As Double = Math.Round(CDbl(dayRows(i).Item("Value")) / 60000, 2)
+                                    If hour > 0 Then ovtrow(day + SheetCount.Calenderstart) = hour
                                 End If
                             Next
                         End If
@@ -264,17 +264,17 @@ Public Class TimeSheet
                         C1TimeSheet.GetCellRange(r.Index, SheetCount.Calenderstart, r.Index, SheetCount.Calenderstart + (My.Settings.TimeSheetDays - 1)).StyleNew.BackColor = Color.DarkGray
                     End If
                     If ovtTime.Checked Then
-                        r = C1TimeSheet.AddItem(valt)
+                        r = C1TimeSheet.AddItem(ovtrow)
                         r.IsNode = True : r.Node.Level = 2
                     End If
 
                     ' r is the last row added, so with overtime on the note is attached to the
                     ' Overtime row.
-                    If action.Length > 0 Then
-                        C1TimeSheet(r.Index, SheetCount.Note) = action
-                        Dim manager As New CellNote(CStr(C1TimeSheet(r.Index, SheetCount.Note)), C1TimeSheet, r.Index)
+                    If comments.Length > 0 Then
+                        C1TimeSheet(r.Index, SheetCount.Note) = comments
+                        Dim note As New CellNote(CStr(C1TimeSheet(r.Index, SheetCount.Note)), C1TimeSheet, r.Index)
                         Dim cellrange As CellRange = C1TimeSheet.GetCellRange(r.Index, SheetCount.TaskName)
-                        cellrange.UserData = manager
+                        cellrange.UserData = note
 
                     End If
 
@@ -379,10 +379,10 @@ Public Class TimeSheet
 
 
     ''' <summary>
-    ''' Sends one assignment per call. It sends either remaining work (remaing True) or the
+    ''' Sends one assignment per call. It sends either remaining work (remaining True) or the
     ''' non-empty day cells of this row as timephased data. Returns True when the server saved it.
     ''' </summary>
-    Private Function saveTimeSheet(ByVal wrow As Integer, Optional ByVal remaing As Boolean = False) As Boolean
+    Private Function saveTimeSheet(ByVal wrow As Integer, Optional ByVal remaining As Boolean = False) As Boolean
         saveTimeSheet = False
         Try
             Dim request As String = "<Request>" & _
@@ -393,7 +393,7 @@ Public Class TimeSheet
             request += "<WUID>" & C1TimeSheet(wrow, SheetCount.WUID) & "</WUID>"
             If CStr(C1TimeSheet(wrow, SheetCount.Note)).Length > 0 Then request += "<Comments><![CDATA[" & C1TimeSheet(wrow, SheetCount.Note) & "]]></Comments>"
             Dim thehour As Integer = 0
-            If remaing Then
+            If remaining Then
                 ' Hours times 60000 are stored in an Integer. 7.5 hours gives 450000, and 24 hours
                 ' gives 1440000.
                 thehour = CDbl(C1TimeSheet(wrow, SheetCount.Remaingwork)) * 60000
@@ -406,15 +406,15 @@ Public Class TimeSheet
 
                 request += "<TimephasedDataSegments>"
                 Dim firstDate As Date = GlobalData.FindFirstDay(shownDate)
-                For [cdate] As Integer = 0 To My.Settings.TimeSheetDays - 1
+                For day As Integer = 0 To My.Settings.TimeSheetDays - 1
                     ' Empty day cells are skipped, so a cleared cell sends nothing for that day.
-                    If Not CStr(C1TimeSheet(wrow, SheetCount.Calenderstart + [cdate])) = "" Then
+                    If Not CStr(C1TimeSheet(wrow, SheetCount.Calenderstart + day)) = "" Then
                         request += "<TimephasedData>" & _
                         "<Type>" & assignmentType & "</Type>" & _
                         "<WUID>" & C1TimeSheet(wrow, SheetCount.WUID) & "</WUID>"
-                        Dim aktdate As Date = DateAdd(DateInterval.Day, [cdate], firstDate)
+                        Dim aktdate As Date = DateAdd(DateInterval.Day, day, firstDate)
                         request = request & "<Day>" & GlobalData.getMSPDay(aktdate) & "000000</Day>"
-                        thehour = CDbl(C1TimeSheet(wrow, SheetCount.Calenderstart + [cdate])) * 60000
+                        thehour = CDbl(C1TimeSheet(wrow, SheetCount.Calenderstart + day)) * 60000
                         request = request & "<Value>" & thehour & "</Value>"
                         request += "</TimephasedData>"
                     End If
@@ -443,19 +443,19 @@ Public Class TimeSheet
             ' With no resolver, the response cannot load external DTDs or entities.
             xml.XmlResolver = Nothing
             xml.LoadXml(request)
-            Dim inner1 As String = xml. _
+            Dim status As String = xml. _
                                 SelectSingleNode("//STATUS").InnerText()
-            Dim inner2 As String = xml. _
+            Dim hresult As String = xml. _
                                 SelectSingleNode("//HRESULT").InnerText()
             ' Success needs both STATUS and HRESULT to be "0". Otherwise the STATUS value is
             ' shown.
-            If inner1.Equals("0") And inner2.Equals("0") Then
+            If status.Equals("0") And hresult.Equals("0") Then
                 setHourColor()
                 saveTimeSheet = True
             Else
                 'If changes are pending on the task project sends then.
                 'Value="106" And Type="StatusManagerUpdatesPending"
-                MsgBox("PDS Error number:" & inner1)
+                MsgBox("PDS Error number:" & status)
             End If
 
         Catch ex As Exception
@@ -500,8 +500,8 @@ Public Class TimeSheet
         Dim save As Boolean = True
         Try
             If isChanged() Then
-                Dim threeL As MsgBoxResult = MsgBox("Timesheet Changed. Do you want to save the changes to project server 2003 ?", vbYesNoCancel, "Save")
-                If threeL = vbYes Then save = saveNow() Else If threeL = vbCancel Then save = False
+                Dim answer As MsgBoxResult = MsgBox("Timesheet Changed. Do you want to save the changes to project server 2003 ?", vbYesNoCancel, "Save")
+                If answer = vbYes Then save = saveNow() Else If answer = vbCancel Then save = False
             End If
             If save Then
                 If number > 0 Or number < 0 Then DateTimePicker1.Value = DateAdd(DateInterval.Day, number, DateTimePicker1.Value)

@@ -12,28 +12,27 @@ Module general
         Try
 
             Dim query As String = "<Request> <ProjectsStatus> </ProjectsStatus></Request>"
-            Dim validation As String = GlobalData.ExecutePds(query)
+            Dim reply As String = GlobalData.ExecutePds(query)
             ' An exact "ERROR" opens the settings dialog; an "ERROR:" prefix only shows the text
             ' and then falls through to the empty-dataset check.
-            If validation.Equals("ERROR") Then
+            If reply.Equals("ERROR") Then
                 MsgBox("Could not access Projecterver due to missing or incorrect access information.")
-                Dim project As New PDSSetting
-                project.ShowDialog()
+                Dim settings As New PDSSetting
+                settings.ShowDialog()
                 Return Nothing
-            ElseIf validation.StartsWith("ERROR:") Then
-                MsgBox(validation.Replace("ERROR:", ""))
+            ElseIf reply.StartsWith("ERROR:") Then
+                MsgBox(reply.Replace("ERROR:", ""))
             Else
                 Dim xmlDoc As New XmlDocument
-                xmlDoc.LoadXml(validation)
+                xmlDoc.LoadXml(reply)
                 ' A missing node makes InnerText throw, which ends in the Nothing return.
-                Dim hresult As String = xmlDoc.SelectSingleNode("//STATUS").InnerText
-                Dim errorStatus As String = xmlDoc.SelectSingleNode("//HRESULT").InnerText
-                ' Both values must be "0": hresult holds STATUS, errorStatus holds HRESULT, and
-                ' the message reports STATUS.
-                If hresult.Equals("0") And errorStatus.Equals("0") Then
-                    projectws.ReadXml(New System.IO.StringReader(validation))
+                Dim status As String = xmlDoc.SelectSingleNode("//STATUS").InnerText
+                Dim hresult As String = xmlDoc.SelectSingleNode("//HRESULT").InnerText
+                ' Both values must be "0", and the message reports STATUS.
+                If status.Equals("0") And hresult.Equals("0") Then
+                    projectws.ReadXml(New System.IO.StringReader(reply))
                 Else
-                    MsgBox("PDS Error number:" & hresult)
+                    MsgBox("PDS Error number:" & status)
                 End If
             End If
         Catch ex As Exception
