@@ -15,18 +15,16 @@ Public Class inforation
     Private Sub inforation_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
 
-        Info.Text = "--------------------------------------------" & Chr(13) & Chr(10)
-        Info.Text += "My machine could not access fabrikam server." & Chr(13) & Chr(10)
-        Info.Text += "Machine Name:" & System.Environment.MachineName & Chr(13) & Chr(10)
-        Info.Text += "License Number:" & My.Settings.LicenseNumber & Chr(13) & Chr(10)
-        Info.Text += "--------------------------------------------" & Chr(13) & Chr(10)
+        Info.Text = "--------------------------------------------" & vbCrLf
+        Info.Text += "My machine could not access fabrikam server." & vbCrLf
+        Info.Text += "Machine Name:" & System.Environment.MachineName & vbCrLf
+        Info.Text += "License Number:" & My.Settings.LicenseNumber & vbCrLf
+        Info.Text += "--------------------------------------------" & vbCrLf
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Try
-            Dim myret As String
-            myret = Info.Text
-            Clipboard.SetDataObject(myret)
+            Clipboard.SetDataObject(Info.Text)
         Catch ex As Exception
 
         End Try
@@ -34,10 +32,9 @@ Public Class inforation
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Try
-            Dim boby As String = ""
+            Dim body As String = Info.Text.Replace(vbCrLf, "<br>")
             Dim ToAddress As String = "Support@fabrikam.example"
-            boby += Info.Text.Replace(Chr(13) & Chr(10), "<br>")
-            Dim mymessage = "mailto:" + ToAddress + "?subject=Cannot access the Fabrikamserver " + "&body=" + boby + ""
+            Dim mymessage = "mailto:" + ToAddress + "?subject=Cannot access the Fabrikamserver " + "&body=" + body
             Dim p As New Process
             p.StartInfo.FileName = mymessage
             p.StartInfo.UseShellExecute = True

@@ -171,8 +171,6 @@ Public Class Gant
             Dim dr1() As DataRow = dtProject.Select(result + "TaskIsSummary=0 and IsDeletedFromProj=0 ", "ProjectID,Start,TaskUID")
 
             Dim firstTaskPrj As Boolean = True
-            Dim mindate As Date = New Date(2003, 1, 1)
-            Dim maxdate As Date = New Date(2003, 1, 1)
             gantt1.Grid.GridStructure.RootNodes.Clear()
 
             For Each mrow As DataRow In dr1
@@ -197,8 +195,6 @@ Public Class Gant
                     node.GetCell(0).Content.Value = mrow.Item("ProjectName")
 
                     SelectedProject = CStr(mrow.Item("ProjectName"))
-                    mindate = Start
-                    maxdate = Finish
                     Dim row1 As GanttRow = GanttRow.FromGridNode(node)
                     Dim titem As TimeItem = row1.Layers(0).AddNewTimeItem()
                     titem.Start = Start
@@ -262,7 +258,7 @@ Public Class Gant
                 ' and reload call FitToScreen right after this, which replaces it.
                 If firstTaskPrj Then
                     firstTaskPrj = False
-                    gantt1.DateScaler.StartTime = CDate(Start)
+                    gantt1.DateScaler.StartTime = Start
                 End If
                 item1.Start = Start
                 item1.Stop = item1.Start.AddDays(days)
@@ -303,8 +299,6 @@ Public Class Gant
             Dim dr1() As DataRow = dtProject.Select("TaskIsSummary=0 and IsDeletedFromProj=0 ", "ProjectID,Start,TaskUID")
 
             Dim firstTaskPrj As Boolean = True
-            Dim mindate As Date = New Date(2003, 1, 1)
-            Dim maxdate As Date = New Date(2003, 1, 1)
 
             For Each mrow As DataRow In dr1
 
@@ -319,8 +313,6 @@ Public Class Gant
                     node.GetCell(0).Content.Value = mrow.Item("ProjectName")
 
                     SelectedProject = CStr(mrow.Item("ProjectName"))
-                    mindate = Start
-                    maxdate = Finish
                     Dim row1 As GanttRow = GanttRow.FromGridNode(node)
                     Dim titem As TimeItem = row1.Layers(0).AddNewTimeItem()
                     titem.Start = Start
@@ -375,7 +367,7 @@ Public Class Gant
                 Dim percentcom As Integer = CInt(mrow.Item("PercentWorkComplete"))
                 If firstTaskPrj Then
                     firstTaskPrj = False
-                    gantt1.DateScaler.StartTime = CDate(Start)
+                    gantt1.DateScaler.StartTime = Start
                 End If
                 item1.Start = Start
                 item1.Stop = item1.Start.AddDays(days)

@@ -199,13 +199,12 @@ Module GlobalData
                 Exit Function
             End If
         Catch ex As System.Net.WebException
-            Dim e As System.Net.WebException = ex
-            If IsNothing(e.Response) Then
+            If IsNothing(ex.Response) Then
 
-                LogonStatus = "Logon Exception Occurred,:" + e.Message
+                LogonStatus = "Logon Exception Occurred,:" + ex.Message
             Else
 
-                LogonStatus = "Logon Exception Occurred:" & e.Message & vbCrLf & e.Response.ResponseUri.AbsoluteUri
+                LogonStatus = "Logon Exception Occurred:" & ex.Message & vbCrLf & ex.Response.ResponseUri.AbsoluteUri
             End If
             LogonStatus = LogonStatus + vbCrLf + " If this problem keep coming you can login by inserting the database information by clicking the Database setting..."
             MessageBox.Show(LogonStatus, Application.ProductName)

@@ -13,8 +13,7 @@ Public Class PDSSetting
             My.Settings.ProjectTrusted = useTrusted.Checked
             My.Settings.RemeberPwd = huskpassword.Checked
             My.Settings.Save()
-            Dim data As String = "<Request><GetLoginInformation/></Request>"
-            data = "<Request><PDSInfo></PDSInfo></Request>"
+            Dim data As String = "<Request><PDSInfo></PDSInfo></Request>"
             Dim rst As String = GlobalData.ExecutePds(data)
             If rst.Equals("ERROR") Then
                 MsgBox("Could not access Projecterver due to missing or incorrect access information.")
@@ -25,7 +24,6 @@ Public Class PDSSetting
                 xdoc.LoadXml(rst)
                 Dim status As String = xdoc.SelectSingleNode("//STATUS").InnerText
                 If status.Equals("0") Then
-                    Dim result As Boolean = True
                     Me.Close()
                     DialogResult = Windows.Forms.DialogResult.OK
 
@@ -66,19 +64,19 @@ Public Class PDSSetting
             Dim days() As String = My.Settings.Hollidays.Split(","c)
             For index As Integer = 0 To days.Length - 1
                 Dim day As String = days(index)
-                If day = CStr(1) Then
+                If day = "1" Then
                     Me.Sunday.Checked = True
-                ElseIf day = CStr(2) Then
+                ElseIf day = "2" Then
                     monday.Checked = True
-                ElseIf day = CStr(3) Then
+                ElseIf day = "3" Then
                     Tuesday.Checked = True
-                ElseIf day = CStr(4) Then
+                ElseIf day = "4" Then
                     wednesday.Checked = True
-                ElseIf day = CStr(5) Then
+                ElseIf day = "5" Then
                     thursday.Checked = True
-                ElseIf day = CStr(6) Then
+                ElseIf day = "6" Then
                     Friday.Checked = True
-                ElseIf day = CStr(7) Then
+                ElseIf day = "7" Then
                     Saturday.Checked = True
                 End If
             Next

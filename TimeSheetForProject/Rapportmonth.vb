@@ -30,9 +30,7 @@ Public Class Rapportmonth
             Dim querystring As String
             Dim rows() As DataRow
             Dim mode As Integer
-            Dim taskname As String
             Dim currentrow As DataRow
-            Dim taskid As Integer
 
 
             querystring = ""
@@ -43,7 +41,6 @@ Public Class Rapportmonth
             End If
 
             rows = data.Select(querystring, "ProjectName")
-            myHours = Nothing
             myHours = New Hours
             Dim rowid As Integer = 0
             For Each currentrow In rows
@@ -56,17 +53,13 @@ Public Class Rapportmonth
                     hourRowAct.ID = rowid
 
                     hourRowAct.Start = DateTimePickerStart.Value.ToShortDateString & " / " & DateTimePickerFinish.Value.ToShortDateString
-                    taskname = currentrow("ProjectName")
-                    hourRowAct.ProjectName = taskname
-                    taskname = currentrow("ResourceName")
-                    hourRowAct.ResourceName = taskname
+                    hourRowAct.ProjectName = currentrow("ProjectName")
+                    hourRowAct.ResourceName = currentrow("ResourceName")
 
-                    taskname = currentrow("TaskName")
-                    hourRowAct.TaskName = taskname
+                    hourRowAct.TaskName = currentrow("TaskName")
 
 
-                    taskid = currentrow("PercentWorkComplete")
-                    hourRowAct.PercentWorkComplete = taskid
+                    hourRowAct.PercentWorkComplete = currentrow("PercentWorkComplete")
                     Dim WUID As Long = CDbl(currentrow("WUID"))
                     Dim Total As Double = 0
                     Dim query As String = "WUID=" & WUID
@@ -75,9 +68,9 @@ Public Class Rapportmonth
                         Dim day As String = rowsForHours(i)("Day")
                         day = day.Substring(0, 8)
                         ' The first 8 characters of Day are read as yyyyMMdd.
-                        Dim myDay As New Date(CType(day.Substring(0, 4), Integer), CDbl(day.Substring(4, 2)), CDbl(day.Substring(6, 2)))
+                        Dim myDay As New Date(day.Substring(0, 4), day.Substring(4, 2), day.Substring(6, 2))
                         ' DateDiff by day ignores time of day, so both range ends are inclusive.
-                        If CType((rowsForHours(i)("Type")), Integer) = 1 And DateDiff(DateInterval.Day, DateTimePickerStart.Value, myDay) >= 0 And DateDiff(DateInterval.Day, DateTimePickerFinish.Value, myDay) <= 0 Then
+                        If CType(rowsForHours(i)("Type"), Integer) = 1 And DateDiff(DateInterval.Day, DateTimePickerStart.Value, myDay) >= 0 And DateDiff(DateInterval.Day, DateTimePickerFinish.Value, myDay) <= 0 Then
                             ' Values are divided by 60000, e.g. 480000 gives 8 hours.
                             Dim hoursAct As Double = CType(rowsForHours(i)("Value"), Double) / 60000
                             If hoursAct > 0 Then
@@ -86,7 +79,7 @@ Public Class Rapportmonth
                             End If
                         End If
                         ' Overtime (type 2) counts only when the sheetovertime setting is on.
-                        If CType((rowsForHours(i)("Type")), Integer) = 2 And My.Settings.sheetovertime And DateDiff(DateInterval.Day, DateTimePickerStart.Value, myDay) >= 0 And DateDiff(DateInterval.Day, DateTimePickerFinish.Value, myDay) <= 0 Then
+                        If CType(rowsForHours(i)("Type"), Integer) = 2 And My.Settings.sheetovertime And DateDiff(DateInterval.Day, DateTimePickerStart.Value, myDay) >= 0 And DateDiff(DateInterval.Day, DateTimePickerFinish.Value, myDay) <= 0 Then
                             Dim hoursAct As Double = CType(rowsForHours(i)("Value"), Double) / 60000
                             If hoursAct > 0 Then
                                 Total = Total + hoursAct
@@ -132,7 +125,7 @@ Public Class Rapportmonth
             Me.Cursor = Cursors.WaitCursor
             Me.Text = "Time Report for " & My.Settings.ProjectUserName
             ' Inclusive day count, e.g. 1 March to 31 March gives 31.
-            Dim daysInMonth As Integer = CType(DateDiff(DateInterval.Day, Me.DateTimePickerStart.Value, Me.DateTimePickerFinish.Value) + 1, Integer)
+            Dim daysInMonth As Integer = DateDiff(DateInterval.Day, Me.DateTimePickerStart.Value, Me.DateTimePickerFinish.Value) + 1
             Dim dataset As DataSet = GlobalData.LoadAssignmentFromPds(Me.DateTimePickerStart.Value, daysInMonth, True, True)
             If Not IsNothing(dataset) Then
                 ' Table 0 holds assignments and table 2 the hour entries matched by WUID.

@@ -60,7 +60,6 @@ Public Class RapportmonthDetails
     Private Sub FetchData(ByVal data As DataTable, ByVal dataHours As DataTable)
         Try
             ' A new Hours set on each reload keeps rows from earlier views out of the report.
-            myHours = Nothing
             myHours = New Hours
             Dim filter As String = ""
             If Projects.SelectedIndex > 0 Then
@@ -174,7 +173,6 @@ endsub:
             Dim s As String
             For i As Integer = 0 To C1Report1.Groups.Count - 1
                 Dim gr As Group = C1Report1.Groups(i)
-                s = gr.Name
                 s = gr.Name
             Next
             C1PrintPreviewControl1.Document = C1Report1.Document

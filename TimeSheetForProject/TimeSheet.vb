@@ -177,7 +177,6 @@ Public Class TimeSheet
     ''' </summary>
     Private Sub FetchData(ByVal data As DataTable, ByVal dataHours As DataTable)
         Try
-            Dim findstart As Integer
             ' The new-project test compares only with the previous task, so rows must stay sorted
             ' by ProjectName or one project would get several header rows.
             Dim sorted() As DataRow = data.Select("", "ProjectName")
@@ -196,7 +195,6 @@ Public Class TimeSheet
                 For itemCount = 0 To C1TimeSheet.Cols.Count - 1
                     newrow(itemCount) = "" : ovtrow(itemCount) = ""
                 Next
-                findstart = CInt(dr.Item("CurrentTrackingMode"))
                 ' Summary tasks and milestones get no row at all.
                 If dr.Item("TaskIsSummary") = "0" And dr.Item("TaskIsMilestone") = "0" Then
                     newrow(SheetCount.ProjectName) = dr.Item("ProjectName")
@@ -226,7 +224,6 @@ Public Class TimeSheet
                     ' characters are read.
                     Dim year As Integer = CInt(longdate.Substring(0, 4)), m As Integer = longdate.Substring(4, 2), d As Integer = longdate.Substring(6, 2)
                     Dim fdate As Date = New Date(year, m, d)
-                    Dim summarytask As Integer = dr.Item("TaskIsSummary"), milestone As Integer = dr.Item("TaskIsMilestone")
                     newrow(SheetCount.Start) = fdate : ovtrow(SheetCount.Start) = fdate
                     longdate = dr.Item("Finish") : year = CInt(longdate.Substring(0, 4)) : m = longdate.Substring(4, 2) : d = longdate.Substring(6, 2)
                     fdate = New Date(year, m, d)
@@ -241,7 +238,6 @@ Public Class TimeSheet
                         Dim dayRows() As DataRow = dataHours.Select(findString)
                         If dayRows.Length > 0 Then
                             For i As Integer = 0 To dayRows.Length - 1
-                                Dim approvalstatus As String = dayRows(i).Item("ApprovalStatus")
                                 ' Type 1 values fill the Hours row and type 2 the Overtime row. A
                                 ' zero value leaves the cell empty, and if several rows match one
                                 ' day the last one wins.
@@ -402,7 +398,7 @@ Public Class TimeSheet
                 Dim assignmentType As String = "1"
                 ' Rows whose column 6 is not "Hours" are overtime rows and are sent as type 2.
                 ' With overtime off, every row is a Hours row and is sent as type 1.
-                If Not C1TimeSheet(wrow, SheetCount.Type).ToString.Equals(("Hours")) Then assignmentType = "2"
+                If Not C1TimeSheet(wrow, SheetCount.Type).ToString.Equals("Hours") Then assignmentType = "2"
 
                 request += "<TimephasedDataSegments>"
                 Dim firstDate As Date = GlobalData.FindFirstDay(shownDate)
